@@ -1,7 +1,7 @@
 Imports System.Data.OleDb
 Imports System.Data.Common
 Imports System.Net.NetworkInformation
-Imports UMPDB.DataAccess
+Imports UMP.DataAccess
 
 Partial Public Class Downloads
 

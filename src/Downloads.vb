@@ -2,7 +2,7 @@ Imports System.Net
 Imports System.Net.Sockets
 Imports System.Text
 Imports System.IO
-Imports UMPDB.DataAccess
+Imports UMP.DataAccess
 
 
 Partial Public Class Downloads

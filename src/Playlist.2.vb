@@ -47,6 +47,7 @@ Partial Public Class Playlist
         If gPrefs.Filter = True Then Me.chkFiltersActive.Checked = True
         '// Load Tree
         LoadTree()
+        LoadSearchTables()
         cboSearch.SelectedItem = "Any"
         cboAge.SelectedItem = "All"
         toolTip.UseFading = True
@@ -70,9 +71,8 @@ Partial Public Class Playlist
 
         sql = ""
 
-        ' GROUP BY gives one row per distinct value. The alias gives all three tables the same
-        ' column name, SearchText.
-        sql = "SELECT [Headers].[Artist] As SearchText FROM [Headers] GROUP BY [Headers].[Artist]"
+        ' GROUP BY gives one row per distinct value.
+        sql = "SELECT [Headers].[Artist] FROM [Headers] GROUP BY [Headers].[Artist]"
         ' The shared connection is opened only if closed and is left open afterwards.
         If cnConn.State = ConnectionState.Closed Then cnConn.Open()
         With cmd
@@ -86,7 +86,7 @@ Partial Public Class Playlist
         ' entries.
         da.Fill(lTableArtist)
 
-        sql = "SELECT [Headers].[Album] As SearchText FROM [Headers] GROUP BY [Headers].[Album]"
+        sql = "SELECT [Headers].[Album] FROM [Headers] GROUP BY [Headers].[Album]"
         With cmd
             .Parameters.Clear()
             .CommandText = sql
@@ -96,7 +96,7 @@ Partial Public Class Playlist
         da.SelectCommand = cmd
         da.Fill(lTableAlbum)
 
-        sql = "SELECT [Headers].[SongTitle] As SearchText FROM [Headers] GROUP BY [Headers].[SongTitle]"
+        sql = "SELECT [Headers].[SongTitle] FROM [Headers] GROUP BY [Headers].[SongTitle]"
         With cmd
             .Parameters.Clear()
             .CommandText = sql

@@ -119,6 +119,11 @@ Partial Public Class Playlist
                 lMenu = "menuGenre"
         End Select
 
+        If cnConn.State = ConnectionState.Closed Then cnConn.Open()
+        oCommand.CommandText = oSQLStatement
+        oCommand.Connection = cnConn
+        oAdapter.SelectCommand = oCommand
+        oAdapter.Fill(oTable)
 
         DataGridView1.DataSource = BindingSource1
         oTable.Locale = System.Globalization.CultureInfo.InvariantCulture

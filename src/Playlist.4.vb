@@ -1,5 +1,5 @@
 Imports System.Data.OleDb
-Imports UMP.UMPCommon
+Imports UMP.Globals
 Partial Public Class Playlist
     Inherits System.Windows.Forms.Form
 

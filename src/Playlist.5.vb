@@ -325,15 +325,15 @@ Partial Public Class Playlist
 
         Select Case cboSearch.SelectedItem
             Case "Any"
-                txtSearch.AutoCompleteCustomSource.AddRange((From d In lTableArtist.Rows.Cast(Of DataRow)() Select d("Artist").ToString).ToArray)
-                txtSearch.AutoCompleteCustomSource.AddRange((From d In lTableAlbum.Rows.Cast(Of DataRow)() Select d("Album").ToString).ToArray)
-                txtSearch.AutoCompleteCustomSource.AddRange((From d In lTableSong.Rows.Cast(Of DataRow)() Select d("SongTitle").ToString).ToArray)
+                txtSearch.AutoCompleteCustomSource.AddRange((From d In lTableArtist.Rows.Cast(Of DataRow)() Select Text = d("Artist").ToString).ToArray)
+                txtSearch.AutoCompleteCustomSource.AddRange((From d In lTableAlbum.Rows.Cast(Of DataRow)() Select Text = d("Album").ToString).ToArray)
+                txtSearch.AutoCompleteCustomSource.AddRange((From d In lTableSong.Rows.Cast(Of DataRow)() Select Text = d("SongTitle").ToString).ToArray)
             Case "Artist"
-                txtSearch.AutoCompleteCustomSource.AddRange((From d In lTableArtist.Rows.Cast(Of DataRow)() Select d("Artist").ToString).ToArray)
+                txtSearch.AutoCompleteCustomSource.AddRange((From d In lTableArtist.Rows.Cast(Of DataRow)() Select Text = d("Artist").ToString).ToArray)
             Case "Album"
-                txtSearch.AutoCompleteCustomSource.AddRange((From d In lTableAlbum.Rows.Cast(Of DataRow)() Select d("Album").ToString).ToArray)
+                txtSearch.AutoCompleteCustomSource.AddRange((From d In lTableAlbum.Rows.Cast(Of DataRow)() Select Text = d("Album").ToString).ToArray)
             Case "Song"
-                txtSearch.AutoCompleteCustomSource.AddRange((From d In lTableSong.Rows.Cast(Of DataRow)() Select d("SongTitle").ToString).ToArray)
+                txtSearch.AutoCompleteCustomSource.AddRange((From d In lTableSong.Rows.Cast(Of DataRow)() Select Text = d("SongTitle").ToString).ToArray)
         End Select
 
     End Sub

@@ -92,7 +92,7 @@ Partial Public Class Playlist
                 sLine = mySR.ReadLine
                 If Not sLine Is Nothing Then
                     If sLine = "UMP!" Then
-                        sDelimiter = Split(sFilename, "\", , CompareMethod.Binary)
+                        sDelimiter = Split(sFilename.Replace(Path.DirectorySeparatorChar, "\"c), "\", , CompareMethod.Binary)
                         listRowData = nList.NewRow()
                         ' The last path segment minus its four-character ".upl" extension, e.g.
                         ' "...\playlist\Rock.upl" gives "Rock".

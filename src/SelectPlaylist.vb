@@ -43,7 +43,7 @@ Public Class SelectPlaylist
                 If Not sLine Is Nothing Then
                     ' A file is listed only if some line reads exactly "UMP!".
                     If sLine = "UMP!" Then
-                        lArrayPath = Split(lPlaylistFile, "\")
+                        lArrayPath = Split(lPlaylistFile.Replace(IO.Path.DirectorySeparatorChar, "\"c), "\")
                         ' Strips the four characters of ".upl": "C:\App\playlist\Rock.upl" splits
                         ' to a last part "Rock.upl" of length 8, and Left with 4 gives "Rock".
                         If lPlaylist <> Strings.Left(lArrayPath(lArrayPath.Count - 1), lArrayPath(lArrayPath.Count - 1).Length - 4) Then

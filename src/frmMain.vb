@@ -214,7 +214,7 @@ Public Class frmMain
 
                 FlushMemory()
                 If FindImage(pEntry, True) <> "" Then
-                    bImage = New Bitmap(FindImage(pEntry, True))
+                    bImage = New Bitmap(FindImage(pEntry, True).Replace("\"c, Path.DirectorySeparatorChar))
                     Me.BackgroundImage = bImage
                 Else
                     Me.BackgroundImage = My.Resources.NoImage
@@ -250,7 +250,7 @@ Public Class frmMain
 
                 FlushMemory()
                 If FindImage(pEntry, True) <> "" Then
-                    bImage = New Bitmap(FindImage(pEntry, True))
+                    bImage = New Bitmap(FindImage(pEntry, True).Replace("\"c, Path.DirectorySeparatorChar))
                     Me.BackgroundImage = bImage
                 Else
                     Me.BackgroundImage = My.Resources.NoImage
@@ -287,7 +287,7 @@ Public Class frmMain
 
                     FlushMemory()
                     If FindImage(pEntry, True) <> "" Then
-                        bImage = New Bitmap(FindImage(pEntry, True))
+                        bImage = New Bitmap(FindImage(pEntry, True).Replace("\"c, Path.DirectorySeparatorChar))
                         Me.BackgroundImage = bImage
                     Else
                         Me.BackgroundImage = My.Resources.NoImage
@@ -590,17 +590,17 @@ Public Class frmMain
                         FindImage = Application.StartupPath & "\images\" & _
                             ValidateFilename(oEntry.Artist) & " - " & _
                             ValidateFilename(oEntry.Album) & ".bmp"
-                        MainImage.Save(FindImage, System.Drawing.Imaging.ImageFormat.Bmp)
+                        MainImage.Save(FindImage.Replace("\"c, Path.DirectorySeparatorChar), System.Drawing.Imaging.ImageFormat.Bmp)
                     Case "JPG"
                         FindImage = Application.StartupPath & "\images\" & _
                             ValidateFilename(oEntry.Artist) & " - " & _
                             ValidateFilename(oEntry.Album) & ".jpg"
-                        MainImage.Save(FindImage, System.Drawing.Imaging.ImageFormat.Jpeg)
+                        MainImage.Save(FindImage.Replace("\"c, Path.DirectorySeparatorChar), System.Drawing.Imaging.ImageFormat.Jpeg)
                     Case "GIF"
                         FindImage = Application.StartupPath & "\images\" & _
                             ValidateFilename(oEntry.Artist) & " - " & _
                             ValidateFilename(oEntry.Album) & ".gif"
-                        MainImage.Save(FindImage, System.Drawing.Imaging.ImageFormat.Gif)
+                        MainImage.Save(FindImage.Replace("\"c, Path.DirectorySeparatorChar), System.Drawing.Imaging.ImageFormat.Gif)
                 End Select
             Else
                 'no image found, so save the no image picture
@@ -610,7 +610,7 @@ Public Class frmMain
                 FindImage = Application.StartupPath & "\images\" & _
                            ValidateFilename(oEntry.Artist) & " - " & _
                            ValidateFilename(oEntry.Album) & ".jpg"
-                NoArt.Save(FindImage, System.Drawing.Imaging.ImageFormat.Jpeg)
+                NoArt.Save(FindImage.Replace("\"c, Path.DirectorySeparatorChar), System.Drawing.Imaging.ImageFormat.Jpeg)
             End If
         End If
 

@@ -7,7 +7,7 @@ Imports System.ComponentModel
 Imports System.Diagnostics
 Imports System.Xml.Serialization
 
-Namespace Global.TORRIREN.Amazon.ECS
+Namespace Amazon.ECS
     
     ''' <summary>
     ''' Holds one bed choice as a name plus an id. AnonymousType:=true gives the class no named
