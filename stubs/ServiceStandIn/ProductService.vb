@@ -46,8 +46,9 @@ Module ProductService
             Return 500
         End If
 
-        Dim result As XElement = New XElement(GetXmlNamespace() + (opName & "Response"),
-                                              <OperationRequest><RequestId><%= Guid.NewGuid().ToString() %></RequestId></OperationRequest>)
+        ' The response element goes out unqualified, its children in the service namespace: Mono's WCF
+        ' client (XmlSerializerFormat) reads the body element only so, as it writes the request's.
+        Dim result As XElement = New XElement(opName & "Response", <OperationRequest/>)
         SyncLock m_Carts
             Select Case opName
                 Case "ItemSearch"
@@ -70,11 +71,12 @@ Module ProductService
     End Function
 
     ''' <summary>
-    ''' A SOAP 1.1 fault; faultcode and faultstring are unqualified, as SOAP 1.1 has them.
+    ''' A SOAP 1.1 fault; faultcode and faultstring are unqualified, as SOAP 1.1 has them. The aws prefix
+    ''' is declared on faultcode itself: Mono's fault reader does not see declarations further up.
     ''' </summary>
     Private Function FaultEnvelope(ByVal code As String, ByVal text As String) As String
-        Return <soap:Envelope xmlns:aws="http://security.amazonaws.com/doc/2007-01-01/"><soap:Body><soap:Fault>
-                   <faultcode xmlns=""><%= code %></faultcode>
+        Return <soap:Envelope><soap:Body><soap:Fault>
+                   <faultcode xmlns="" <%= New XAttribute(XNamespace.Xmlns + "aws", GetXmlNamespace(aws).NamespaceName) %>><%= code %></faultcode>
                    <faultstring xmlns=""><%= text %></faultstring>
                </soap:Fault></soap:Body></soap:Envelope>.ToString()
     End Function
@@ -116,13 +118,12 @@ Module ProductService
         Return <Items>
                    <Request><%= errors %></Request>
                    <TotalResults><%= albums.Count %></TotalResults>
-                   <TotalPages><%= If(albums.Count > 0, 1, 0) %></TotalPages>
                    <%= From a In albums Select
                        <Item>
                            <ASIN><%= a.Asin %></ASIN>
                            <%= ImageElement("MediumImage", a) %>
                            <%= ImageElement("LargeImage", a) %>
-                           <ImageSets><ImageSet Category="primary"><%= ImageElement("MediumImage", a) %><%= ImageElement("LargeImage", a) %></ImageSet></ImageSets>
+                           <ImageSets><ImageSet Category="primary"/></ImageSets>
                            <ItemAttributes>
                                <Artist><%= a.Artist %></Artist>
                                <Title><%= a.Title %></Title>
