@@ -235,7 +235,7 @@ Public Class NNTPConfig
 
 
     Private Sub LinkLabel1_LinkClicked(ByVal sender As System.Object, ByVal e As System.Windows.Forms.LinkLabelLinkClickedEventArgs) Handles LinkLabel1.LinkClicked
-        System.Diagnostics.Process.Start("http://ump.example/Page/Usenet.aspx")
+        System.Diagnostics.Process.Start("xdg-open", "http://ump.example/Page/Usenet.aspx")
     End Sub
     Private Sub btnBrowseFolder_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnBrowseFolder.Click
         With Me.FolderBrowserDialog1
@@ -383,7 +383,7 @@ Public Class NNTPConfig
     End Sub
 
     Private Sub lnkGetLicense_LinkClicked(ByVal sender As System.Object, ByVal e As System.Windows.Forms.LinkLabelLinkClickedEventArgs) Handles lnkGetLicense.LinkClicked
-        System.Diagnostics.Process.Start("http://ump.example/Page/Feat_Register.aspx")
+        System.Diagnostics.Process.Start("xdg-open", "http://ump.example/Page/Feat_Register.aspx")
     End Sub
 
     Private Sub lblWhyRegister_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles lblWhyRegister.Click

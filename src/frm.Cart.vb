@@ -234,7 +234,7 @@ Public Class Cart
     Private Sub btnCheckout_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnCheckout.Click
         If MsgBox("UMP! will now open up your default browser and take you to Amazon to complete your order.", MsgBoxStyle.Information + MsgBoxStyle.OkCancel, "Proceed To Checkout") = MsgBoxResult.Ok Then
             ' lURL is the purchase URL from the most recent LoadCart.
-            System.Diagnostics.Process.Start(lURL)
+            System.Diagnostics.Process.Start("xdg-open", lURL)
             gCartIsEmpty = True
             Me.Close()
         End If
