@@ -238,8 +238,8 @@ CloseConnection:
     End Sub
 
     ''' <summary>
-    ''' Decodes the uuencoded parts joined into one text, read line by line through
-    ''' Encoding.Default.
+    ''' Decodes the uuencoded parts joined into one text, each part on lines of its own, read
+    ''' line by line through Encoding.Default.
     ''' </summary>
     Public Shared Sub uuDecode(ByVal oBuffer As Collection, ByVal oPlay As UMPPlayList)
         Dim buffSize As Integer = 1048576 '1Meg
@@ -255,7 +255,7 @@ CloseConnection:
 
         On Error Resume Next
         For i = 1 To oBuffer.Count
-            vSb.Append(oBuffer(i).ToString)
+            vSb.Append(oBuffer(i).ToString & vbCrLf)
         Next
         Dim bArticleBody() As Byte = System.Text.Encoding.Default.GetBytes(vSb.ToString.ToCharArray)
         Dim msStream As New IO.MemoryStream(bArticleBody)
@@ -279,12 +279,13 @@ CloseConnection:
                     ' An "end" line or an empty line stops reading.
                     If s <> "end" And s <> "" Then
                         j = Asc(s.Substring(0, 1))
-                        ' The first data line fixes the line length. Only lines whose length
-                        ' character matches it are decoded, and a backtick (96) marks a
-                        ' zero-length line.
+                        ' The first data line fixes the line length. Lines whose length
+                        ' character matches it are decoded, and so is any other, such as a short
+                        ' last one, whose text is as long as that character says. A backtick (96)
+                        ' marks a zero-length line.
                         If numBytes = 0 Then numBytes = j
                         If (j <> 96) Then
-                            If j = numBytes Then
+                            If j = numBytes Or s.Length = 1 + 4 * Math.Ceiling((j - 32) / 3) Then
                                 ' The length character minus 32 is the byte count; for example
                                 ' "M" (77) gives 45.
                                 vNb.Append(uuDecoder(s.Substring(1, s.Length - 1).ToCharArray, j - 32))
@@ -679,6 +680,7 @@ errHandler:
         Try
             Dim pos As Integer = 0
             Dim ChunkEnding As String = ""
+            Dim LastChunk As String = ""
             Dim dotArray As New System.Collections.ArrayList
             Const okay As String = "222"
 
@@ -694,11 +696,12 @@ errHandler:
                 Me.NewChunk = System.Text.Encoding.ASCII.GetString(downBuffer, 0, bytesSize)
 
                 ' 423 means there is no such article in the current group.
-                If Me.NewChunk.Substring(0, 3) = "423" Then
+                If Left(Me.NewChunk, 3) = "423" Then
                     Return False
                 End If
 
-                If Me.NewChunk.Substring(Me.NewChunk.Length - 5, 5) = vbCrLf & "." & vbCrLf Then
+                ' The closing "\r\n.\r\n" may be split over the last two reads.
+                If Right(Right(LastChunk, 4) & Me.NewChunk, 5) = vbCrLf & "." & vbCrLf Then
                     '' Remove the ending double dots
                     If Me.NewChunk.Contains(vbCrLf & "..") Then
                         'we have dot place added in
@@ -715,8 +718,11 @@ errHandler:
                     End If
                     pos = 0
 
-                    ' Stops five bytes short to drop the final "\r\n.\r\n".
-                    For pos = 0 To bytesSize - 6
+                    ' Stops five bytes short to drop the final "\r\n.\r\n"; of a last read shorter
+                    ' than that, the rest is cut from what the previous read wrote. A reply that
+                    ' came in one read skips its status line, as below.
+                    If bytesSize < 5 Then msFinal.SetLength(msFinal.Length + bytesSize - 5)
+                    For pos = If(LastChunk = "" And Left(Me.NewChunk, 3) = okay, InStr(Me.NewChunk, vbLf), 0) To bytesSize - 6
                         If dotArray.Contains(pos) Then
                             Continue For
                         End If
@@ -765,7 +771,7 @@ errHandler:
 
                 ' The first chunk opens with the 222 status line; every byte up to and
                 ' including its first LF is skipped.
-                If Me.NewChunk.Substring(0, 3) = okay And pos = 0 Then
+                If Left(Me.NewChunk, 3) = okay And pos = 0 Then
                     pos = 0
                     Do While pos < bytesSize
                         If pos < InStr(NewChunk, vbLf) Then
@@ -809,6 +815,7 @@ errHandler:
                         End If
                     End If
                 End If
+                LastChunk = Me.NewChunk
             End While
 
             msFinal.Position = 0

@@ -85,12 +85,13 @@ Public Class EditFilters
 
         If cnConn.State = ConnectionState.Closed Then cnConn.Open()
 
-        ' Each pass deletes and removes the first selected entry; removing it from Items also
-        ' drops it from SelectedItems, so the loop ends once nothing is selected.
+        ' Each pass deletes and removes the last selected entry; removing it from Items also
+        ' drops it from SelectedItems, so the loop ends once nothing is selected. The last, as Mono
+        ' does not move the selection of the entries after a removed one.
         While lstAlbums.SelectedItems.Count > 0
             With Cmd
                 .Parameters.Clear()
-                .Parameters.AddWithValue("@Description", lstAlbums.SelectedItem.ToString)
+                .Parameters.AddWithValue("@Description", lstAlbums.SelectedItems(lstAlbums.SelectedItems.Count - 1).ToString)
                 .CommandText = StrSQL
                 .CommandType = CommandType.Text
                 .Connection = cnConn
@@ -112,7 +113,7 @@ Public Class EditFilters
                     InsSel = 0
                 End If
             End If
-            lstAlbums.Items.Remove(lstAlbums.SelectedItem)
+            lstAlbums.Items.Remove(lstAlbums.SelectedItems(lstAlbums.SelectedItems.Count - 1))
 
         End While
 
@@ -217,7 +218,7 @@ Public Class EditFilters
         While lstArtist.SelectedItems.Count > 0
             With Cmd
                 .Parameters.Clear()
-                .Parameters.AddWithValue("@Description", lstArtist.SelectedItem.ToString)
+                .Parameters.AddWithValue("@Description", lstArtist.SelectedItems(lstArtist.SelectedItems.Count - 1).ToString)
                 .CommandText = StrSQL
                 .CommandType = CommandType.Text
                 .Connection = cnConn
@@ -234,7 +235,7 @@ Public Class EditFilters
                     InsSel = 0
                 End If
             End If
-            lstArtist.Items.Remove(lstArtist.SelectedItem)
+            lstArtist.Items.Remove(lstArtist.SelectedItems(lstArtist.SelectedItems.Count - 1))
         End While
 
         If InsSel > -1 And lstArtist.Items.Count > 0 Then

@@ -203,11 +203,13 @@ Public Class NNTPConfig
             End Select
         End If
 
-        Me.Hide()
+        ' The dialog is shown with ShowDialog; setting DialogResult ends it. Under Mono, Hide()
+        ' left the main window disabled.
+        Me.DialogResult = Windows.Forms.DialogResult.OK
     End Sub
 
     Private Sub btnCancel_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnCancel.Click
-        Me.Hide()
+        Me.DialogResult = Windows.Forms.DialogResult.Cancel
     End Sub
 
     Public Shared Function TestNNTP() As Boolean

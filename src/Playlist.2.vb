@@ -195,4 +195,13 @@ Partial Public Class Playlist
     Private Sub treeSelection_AfterSelect(sender As Object, e As System.Windows.Forms.TreeViewEventArgs) Handles treeSelection.AfterSelect
         TreeAfterSelect()
     End Sub
+
+    ' Mono's grid makes its columns and rows only when its DataSource is set, not when the binding
+    ' source it already shows gets a new table, so it is bound again each time. Mono draws no text
+    ' in the 16 pixel rows set for Windows, so they are made a pixel taller.
+    Private Sub BindingSource1_DataSourceChanged(sender As Object, e As System.EventArgs) Handles BindingSource1.DataSourceChanged
+        DataGridView1.RowTemplate.Height = 17
+        DataGridView1.DataSource = Nothing
+        DataGridView1.DataSource = BindingSource1
+    End Sub
 End Class

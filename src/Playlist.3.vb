@@ -29,8 +29,10 @@ Partial Public Class Playlist
                 Select Case treeSelection.SelectedNode.Level
                     Case 0
                         GetNode0List()
+                    ' The node's text is passed, as GetArtistSongs reads it from the tree only
+                    ' while a tree click set lControl, which comes after this selection.
                     Case 1
-                        GetArtistSongs(0)
+                        GetArtistSongs(0, treeSelection.SelectedNode.Text)
                 End Select
 
             Case "G"
@@ -38,7 +40,7 @@ Partial Public Class Playlist
                     Case 0
                         GetNode0List()
                     Case 1
-                        GetArtistSongs(0)
+                        GetArtistSongs(0, treeSelection.SelectedNode.Text)
                 End Select
 
             Case "P"
@@ -153,9 +155,10 @@ Partial Public Class Playlist
         "NOT IN (SELECT [Filtered].[Description] FROM [Filtered] WHERE [Filtered].[FilterType] = 'ALBUM') " & _
         "AND [Headers].[Genre] NOT IN (SELECT [Filtered].[Description] FROM [Filtered] WHERE [Filtered].[FilterType] = 'GENRE')"
 
-        oFavorites = " [Headers].[Artist] IN (SELECT [Favorites].[Description] FROM [Favorites] WHERE [Favorites].[FilterType] = 'ARTIST') OR [Headers].[Album] IN (SELECT [Favorites].[Description] FROM [Favorites] " & _
+        ' In brackets, as in the other lists, so the newsgroup and age clauses hold for all three ORs.
+        oFavorites = " ([Headers].[Artist] IN (SELECT [Favorites].[Description] FROM [Favorites] WHERE [Favorites].[FilterType] = 'ARTIST') OR [Headers].[Album] IN (SELECT [Favorites].[Description] FROM [Favorites] " & _
         "WHERE [Favorites].[FilterType] = 'ALBUM') OR [Headers].[Genre] IN (SELECT [Favorites].[Description] FROM [Favorites] " & _
-        "WHERE [Favorites].[FilterType] = 'GENRE')"
+        "WHERE [Favorites].[FilterType] = 'GENRE'))"
 
         oFilterDate = " [DateAdded] >= " & lFilterDate.ToString
 

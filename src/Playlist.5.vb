@@ -481,6 +481,25 @@ Partial Public Class Playlist
 
     End Sub
 
+    ' Mono's grid never raises RowContextMenuStripNeeded, so a right click on a row asks for the
+    ' row's menu here, and the grid shows it as its own menu when the button comes up.
+    Private Sub DataGridView1_CellMouseDown(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellMouseEventArgs) Handles DataGridView1.CellMouseDown
+        If e.Button <> Windows.Forms.MouseButtons.Right Or e.RowIndex < 0 Then Exit Sub
+        Dim mArgs As New DataGridViewRowContextMenuStripNeededEventArgs(e.RowIndex)
+        DataGridView1_RowContextMenuStripNeeded(DataGridView1, mArgs)
+        DataGridView1.ContextMenuStrip = mArgs.ContextMenuStrip
+    End Sub
+
+    ' Mono's grid also makes a right-clicked row the only selected one; a right click inside the
+    ' selection selects its rows again afterwards, so the menu acts on all of them.
+    Private Sub DataGridView1_MouseDown(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles DataGridView1.MouseDown
+        Dim mHit As DataGridView.HitTestInfo = DataGridView1.HitTest(e.X, e.Y)
+        If e.Button <> Windows.Forms.MouseButtons.Right Or mHit.RowIndex < 0 Then Exit Sub
+        If DataGridView1.Rows(mHit.RowIndex).Selected = False Then Exit Sub
+        Dim mRows As List(Of DataGridViewRow) = DataGridView1.SelectedRows.Cast(Of DataGridViewRow)().ToList()
+        BeginInvoke(Sub() mRows.ForEach(Sub(r) r.Selected = True))
+    End Sub
+
     Private Sub btnSearch_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnSearch.Click
 
         ' A blank or whitespace-only search is ignored, so no query runs.

@@ -156,9 +156,10 @@ Partial Public Class Playlist
                 ' 5 becomes 4 when row 2 goes.
                 If row.Index < frmMain.btnPlay.Tag Then frmMain.btnPlay.Tag -= 1
                 ' gNowPlaying and the grid rows share indexes. The list entry is removed first
-                ' because row.Index no longer points at the entry once the row is removed.
+                ' because row.Index no longer points at the entry once the row is removed. The row
+                ' goes from the bound NPtable: Mono's grid takes Rows.Remove off its own list only.
                 gNowPlaying.RemoveAt(row.Index)
-                DataGridView1.Rows.Remove(row)
+                NPtable.Rows.RemoveAt(row.Index)
             End If
         Next
 
@@ -521,6 +522,10 @@ Partial Public Class Playlist
                 treeSelection.ContextMenuStrip = Nothing
             Case Else : treeSelection.ContextMenuStrip = Nothing
         End Select
+
+        ' Mono asks a control for its context menu before it raises NodeMouseClick, while MouseDown has
+        ' just taken the menu away, so the menu chosen above is opened here.
+        If e.Button = Windows.Forms.MouseButtons.Right And Not treeSelection.ContextMenuStrip Is Nothing Then treeSelection.ContextMenuStrip.Show(treeSelection, e.Location)
 
     End Sub
 

@@ -13,7 +13,9 @@ Partial Public Class Playlist
                 lCurrentPlaylist = ""
             End If
 
-            DataGridView1.Rows.Remove(row)
+            ' The row goes from the bound list: Mono's grid takes Rows.Remove off its own list only,
+            ' and its later rows then show the wrong playlists.
+            row.DataBoundItem.Delete()
 
             ' Any exception from the delete is swallowed; the row has already left the grid by
             ' this point.

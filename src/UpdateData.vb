@@ -919,7 +919,8 @@ Public Class UpdateData
 
                 .Response = .Response & .NewChunk
 
-                If .NewChunk.Substring(.NewChunk.Length - 5, 5) = vbCrLf & "." & vbCrLf Then
+                ' The closing "\r\n.\r\n" may be split over the last two reads.
+                If Right(.Response, 5) = vbCrLf & "." & vbCrLf Then
                     .Response = .Response.Substring(0, .Response.Length - 3)
                     Exit While
                 End If
@@ -1037,6 +1038,7 @@ Public Class UpdateData
         Dim j As Integer = 0
         Dim LastBreak As New ArrayList
         Dim HalfChunk As String = ""
+        Dim LastChunk As String = ""
 
         ReDim downBuffer(2047)
 
@@ -1051,12 +1053,15 @@ Public Class UpdateData
                 LastBreak.Clear()
                 NewChunk = System.Text.Encoding.ASCII.GetString(downBuffer, 0, bytesSize)
 
-                If NewChunk.Substring(0, 3) = "423" Then
+                If Left(NewChunk, 3) = "423" Then
                     'Article not found on server.  Exit and move on.
                     Return False
                 End If
 
-                If NewChunk.Substring(NewChunk.Length - 5, 5) = vbCrLf & "." & vbCrLf Then
+                ' The closing "\r\n.\r\n" may be split over the last two reads; then the rest of it
+                ' is cut from what the previous read wrote.
+                If Right(Right(LastChunk, 4) & NewChunk, 5) = vbCrLf & "." & vbCrLf Then
+                    If bytesSize < 5 Then ms.SetLength(ms.Length + bytesSize - 5)
 
                     If NewChunk.Contains(vbCrLf & "..") Then
                         Dim temp As Integer = 1
@@ -1082,19 +1087,19 @@ Public Class UpdateData
                     Select Case HalfChunk
                         Case "."
                             If NewChunk.Length >= 1 Then
-                                If NewChunk.Substring(1, 1) = "." Then
+                                If NewChunk.Substring(0, 1) = "." Then
                                     LastBreak.Add(0)
                                 End If
                             End If
                         Case ".."
                             If NewChunk.Length >= 2 Then
-                                If NewChunk.Substring(1, 2) = ".." Then
+                                If NewChunk.Substring(0, 2) = ".." Then
                                     LastBreak.Add(1)
                                 End If
                             End If
                         Case vbLf & ".."
                             If NewChunk.Length >= 3 Then
-                                If NewChunk.Substring(1, 3) = vbLf & ".." Then
+                                If NewChunk.Substring(0, 3) = vbLf & ".." Then
                                     LastBreak.Add(2)
                                 End If
                             End If
@@ -1111,7 +1116,7 @@ Public Class UpdateData
                     Loop Until j < 1
                 End If
 
-                If NewChunk.Substring(0, 3) = "222" And j = 0 Then
+                If Left(NewChunk, 3) = "222" And j = 0 Then
                     j = 0
                     While j < bytesSize
                         If j >= InStr(NewChunk, vbLf) Then
@@ -1148,6 +1153,7 @@ Public Class UpdateData
                         End If
                     End If
                 End If
+                LastChunk = NewChunk
 
             End While
 

@@ -1327,10 +1327,9 @@ Public Class frmMain
             tDownloader.Enabled = True
             Exit Sub
         End If
-        ' The entry goes back to the index saved when the download began, not the current Tag,
-        ' since the user may have skipped tracks meanwhile. A cancelled download leaves the list
-        ' untouched; both paths re-enable the download timer.
-        gNowPlaying.Item(gTempPlayIndex) = gTempEntry
+        ' gTempEntry is the queue's own entry, filled in place, so nothing is put back: a queue
+        ' moved, cleared or replaced meanwhile stays as it is. A cancelled download leaves the list
+        ' untouched too; both paths re-enable the download timer.
         tDownloader.Enabled = True
     End Sub
 

@@ -1,6 +1,9 @@
 ' Stands in for NAudio.Wave.Mp3FileReader (NAudio's MP3 file reader, which no served NAudio package has).
 ' The MP3 data is decoded by NLayer's MpegFile; the stream gives IEEE float samples, which WaveChannel32 takes.
-' A seek starts a new MpegFile over the same data: NLayer 1.14.0 can fail seeking a reader that has already read.
+' A seek starts a new MpegFile over the same data and decodes up to the position (NLayer 1.14.0's own seek
+' fails past the first frames).
+' NLayer 1.14.0 gives only half the samples of an MPEG-2 (22.05 kHz) file, so the song fixtures and src/na.dat
+' (a 2 s 220 Hz tone, made as the fixtures are) are MPEG-1.
 Imports System.IO
 Imports NLayer
 
@@ -41,7 +44,12 @@ Namespace Global.NAudio.Wave
             Set(value As Long)
                 mpeg.Dispose()
                 mpeg = New MpegFile(inputStream)
-                mpeg.Position = value
+                ' Its own seek gives nothing past the frames NLayer 1.14.0 has read ahead, so the samples
+                ' before the position are decoded and dropped.
+                Dim skip(65535) As Byte
+                Do While mpeg.Position < value
+                    If mpeg.ReadSamples(skip, 0, CInt(Math.Min(skip.Length, value - mpeg.Position))) = 0 Then Exit Do
+                Loop
             End Set
         End Property
 

@@ -16,8 +16,9 @@ dotnet build stubs/ServiceStandIn/ServiceStandIn.vbproj -nologo -v q -o stubs/Se
 # start_standins RUNDIR: starts both servers with their state in RUNDIR and sets the environment the
 # player runs in; they stop when the calling shell exits.
 start_standins() {
-  local run="$1"
-  mkdir -p "$run/standins"
+  mkdir -p "$1/standins"
+  # Absolute: the callers cd into RUNDIR before the player reads UMP_BROWSER_LOG.
+  local run; run="$(cd "$1" && pwd)"
   sh "$stubs/ServiceStandIn/make-certs.sh" "$run/standins/certs" >/dev/null 2>&1
   mono "$stubs/NntpServer/bin/NntpServer.exe" "$UMP_NNTP_PORT" "$stubs/../tests/fixtures/nntp" \
     "$UMP_NNTP_USER" "$UMP_NNTP_PASSWORD" > "$run/standins/nntp.log" 2>&1 &

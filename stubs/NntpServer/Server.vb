@@ -46,8 +46,8 @@ Module Server
         Using client
             Dim stream As NetworkStream = client.GetStream()
             Dim reader As New StreamReader(stream, Latin1)
-            ' Each reply goes out in one write: the player's reads expect a reply's end to arrive
-            ' together with the rest of it.
+            ' Each reply goes out in one write, so that the player's 2048-byte reads split it
+            ' where Spool.EncodeSong expects.
             Dim send As Action(Of String) = Sub(text As String)
                                                  Dim bytes() As Byte = Latin1.GetBytes(text)
                                                  stream.Write(bytes, 0, bytes.Length)

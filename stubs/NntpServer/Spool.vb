@@ -112,10 +112,9 @@ Public Class Spool
 
     ''' <summary>
     ''' Splits a song into parts and encodes them. The player (Downloads.FetchArticle) reads a BODY
-    ''' reply in 2048-byte reads and only handles a reply whose status line comes in a read before the
-    ''' last one, whose last read holds all of the closing CRLF.CRLF, whose later reads do not open
-    ''' with "222" or "423", and with no dot-stuffed pair split into the last read. So the part size is
-    ''' nudged until every part's reply reads that way.
+    ''' reply in 2048-byte reads and only handles a reply whose later reads do not open with "222" or
+    ''' "423", and with no dot-stuffed pair split into the last read. So the part size is nudged until
+    ''' every part's reply reads that way.
     ''' </summary>
     Private Function EncodeSong(ByVal data() As Byte, ByVal name As String, ByVal encoding As String, ByVal numbers As List(Of Integer), ByVal group As String) As String()()
         Dim n As Integer = numbers.Count
@@ -138,12 +137,11 @@ Public Class Spool
 
     Private Shared Function ReadsWhole(ByVal reply As String) As Boolean
         Dim r As Integer = reply.Length Mod 2048
-        If reply.Length <= 2048 OrElse (r >= 1 AndAlso r <= 4) Then Return False
         For k As Integer = 2048 To reply.Length - 1 Step 2048
             If reply.Substring(k, 3) = "222" OrElse reply.Substring(k, 3) = "423" Then Return False
         Next
         Dim lastRead As Integer = reply.Length - If(r = 0, 2048, r)
-        Dim pair As Integer = reply.IndexOf(vbCrLf & "..", lastRead - 3, StringComparison.Ordinal)
+        Dim pair As Integer = reply.IndexOf(vbCrLf & "..", Math.Max(0, lastRead - 3), StringComparison.Ordinal)
         Return pair < 0 OrElse pair >= lastRead
     End Function
 
@@ -181,8 +179,7 @@ Public Class Spool
 
     ''' <summary>
     ''' One uuencode part: the first opens with "begin 644 name", the last closes with "`" and "end".
-    ''' Later parts open with a text line, since the player joins the parts' bodies with no line
-    ''' break between them.
+    ''' Later parts open with a text line, as posters' parts often do.
     ''' </summary>
     Private Shared Function UuPart(ByVal data() As Byte, ByVal start As Integer, ByVal count As Integer, ByVal part As Integer, ByVal total As Integer, ByVal name As String) As String()
         Dim lines As New List(Of String)

@@ -78,6 +78,9 @@ Module Proxy
                     End If
                     Console.WriteLine(req.Method & " " & host2 & pathAndQuery & " -> " & status)
                     WriteResponse(stream, status, contentType, body)
+                    ' One request a connection: Mono's client, reusing a kept-alive connection, now
+                    ' and then missed the reply and waited out its one-minute timeout.
+                    Exit Do
                 Loop
             End Using
         Catch ex As Exception
@@ -89,7 +92,8 @@ Module Proxy
         Dim reason As String = If(status = 200, "OK", If(status = 500, "Internal Server Error", If(status = 502, "Bad Gateway", "Not Found")))
         Dim head As String = "HTTP/1.1 " & status & " " & reason & vbCrLf &
                              "Content-Type: " & contentType & vbCrLf &
-                             "Content-Length: " & body.Length & vbCrLf & vbCrLf
+                             "Content-Length: " & body.Length & vbCrLf &
+                             "Connection: close" & vbCrLf & vbCrLf
         Dim headBytes As Byte() = Encoding.ASCII.GetBytes(head)
         stream.Write(headBytes, 0, headBytes.Length)
         stream.Write(body, 0, body.Length)

@@ -45,6 +45,20 @@ Public Module Harness
         If failure IsNot Nothing Then Throw New Exception(failure.Message, failure)
     End Sub
 
+    ''' <summary>
+    ''' The program's start, frmMain's Load (registry, databases), with the shared connections
+    ''' closed first as they are when the program starts.
+    ''' </summary>
+    Public Sub StartProgram()
+        Ui(Sub()
+               For Each cn In {cnConn, cnConfig, cnParts}
+                   If cn.State = ConnectionState.Open Then cn.Close()
+               Next
+               Dim main = DefaultForm("frmMain")
+               CallPrivate(main, "frmMain_Load", main, EventArgs.Empty)
+           End Sub)
+    End Sub
+
     ''' <summary>The program's default instance of a form (My.Forms).</summary>
     Public Function DefaultForm(ByVal name As String) As Form
         Dim myProject = GetType(UMP.DataAccess).Assembly.GetType("UMP.My.MyProject")

@@ -11,10 +11,7 @@ Public Class StartTests
 
     <Fact>
     Public Sub MainFormLoadMakesTheDatabasesAndTheirTables()
-        Ui(Sub()
-               Dim main = DefaultForm("frmMain")
-               CallPrivate(main, "frmMain_Load", main, EventArgs.Empty)
-           End Sub)
+        StartProgram()
         For Each db In {"UMPM", "UMPF", "UMPC"}
             Assert.True(File.Exists(Path.Combine(Application.StartupPath, "data", db & ".dat")), db)
         Next
