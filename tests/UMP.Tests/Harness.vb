@@ -50,12 +50,19 @@ Public Module Harness
     ''' closed first as they are when the program starts.
     ''' </summary>
     Public Sub StartProgram()
+        CloseConnections()
+        Ui(Sub()
+               Dim main = DefaultForm("frmMain")
+               CallPrivate(main, "frmMain_Load", main, EventArgs.Empty)
+           End Sub)
+    End Sub
+
+    ''' <summary>Closes the program's three shared connections where they are open.</summary>
+    Public Sub CloseConnections()
         Ui(Sub()
                For Each cn In {cnConn, cnConfig, cnParts}
                    If cn.State = ConnectionState.Open Then cn.Close()
                Next
-               Dim main = DefaultForm("frmMain")
-               CallPrivate(main, "frmMain_Load", main, EventArgs.Empty)
            End Sub)
     End Sub
 

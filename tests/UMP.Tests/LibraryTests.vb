@@ -27,15 +27,6 @@ Friend Module Library
               article, title, artist, album, year, genre, track, various, If(added = 0, CInt(Format(Now, "yyyyMMdd")), added))
     End Sub
 
-    ''' <summary>Closes the connections that the program leaves open, as closing the main window does.</summary>
-    Friend Sub CloseConnections()
-        Ui(Sub()
-               For Each cn In {cnConn, cnConfig, cnParts}
-                   If cn.State = ConnectionState.Open Then cn.Close()
-               Next
-           End Sub)
-    End Sub
-
     Private Sub Prepare()
         If prepared Then Return
         StartProgram()
