@@ -81,8 +81,8 @@ Partial Public Class Playlist
                 objSong = New UMPPlayList
                 AddToFilters("ARTIST", row.DataBoundItem("Artist").ToString.TrimEnd(Chr(0)))
                 If chkFiltersActive.Checked = True Then
-                    treeSelection.Nodes.Remove(treeSelection.Nodes.Item(gArtistNode).Nodes(DataGridView1.SelectedRows(0).Index))
-                    DataGridView1.Rows.Remove(row)
+                    treeSelection.Nodes.Item(gArtistNode).Nodes(DataGridView1.SelectedRows(0).Index).Remove()     'Node.Remove: Mono's root collection removes only its own nodes
+                    row.DataBoundItem.Delete()     'The bound row: Mono's grid takes Rows.Remove off its own list only
                 End If
             Next
         End If
@@ -106,8 +106,8 @@ Partial Public Class Playlist
                 objSong = New UMPPlayList
                 AddToFilters("ALBUM", row.DataBoundItem("Album").ToString.TrimEnd(Chr(0)))
                 If chkFiltersActive.Checked Then
-                    treeSelection.Nodes.Remove(treeSelection.Nodes.Item(gAlbumNode).Nodes(DataGridView1.SelectedRows(0).Index))
-                    DataGridView1.Rows.Remove(row)
+                    treeSelection.Nodes.Item(gAlbumNode).Nodes(DataGridView1.SelectedRows(0).Index).Remove()     'Node.Remove: Mono's root collection removes only its own nodes
+                    row.DataBoundItem.Delete()     'The bound row: Mono's grid takes Rows.Remove off its own list only
                 End If
             Next
         End If
@@ -133,8 +133,8 @@ Partial Public Class Playlist
                 objSong = New UMPPlayList
                 AddToFilters("GENRE", row.DataBoundItem("Genre").ToString.TrimEnd(Chr(0)))
                 If chkFiltersActive.Checked Then
-                    treeSelection.Nodes.Remove(treeSelection.Nodes.Item(gGenreNode).Nodes(DataGridView1.SelectedRows(0).Index))
-                    DataGridView1.Rows.Remove(row)
+                    treeSelection.Nodes.Item(gGenreNode).Nodes(DataGridView1.SelectedRows(0).Index).Remove()     'Node.Remove: Mono's root collection removes only its own nodes
+                    row.DataBoundItem.Delete()     'The bound row: Mono's grid takes Rows.Remove off its own list only
                 End If
             Next
         End If

@@ -113,6 +113,19 @@ Public Class FilterTests
     End Sub
 
     <Fact>
+    Public Sub FilteringAGridRowWhileFiltersAreOnTakesOnlyThatRowAway()
+        Dim pl = Browse(Alpha, Beta, Gamma)
+        Ui(Sub()
+               Check(pl, "chkFiltersActive", True)
+               Tree(pl).SelectedNode = Node(pl, "Artist")
+               SelectRow(pl, "Artist", "Zed Beta")
+               CallPrivate(pl, "menuArtistAddToFiltered_Click", pl, EventArgs.Empty)
+               Assert.Equal({"Zed Alpha", "Zed Gamma"}, Mine(Column(pl, "Artist")))
+               Assert.Equal({"Zed Alpha", "Zed Gamma"}, Mine(Names(Node(pl, "Artist").Nodes)))
+           End Sub)
+    End Sub
+
+    <Fact>
     Public Sub TheDialogListsEntriesByKindRemovesTheChosenOnesAndClearsATab()
         Dim pl = Browse()
         Ui(Sub()
