@@ -10,14 +10,6 @@ Friend Module Shop
     Friend Const PureTones As String = "OL1-B00SINE001-STANDIN"
     Friend Const ToneSampler As String = "OL1-B00TONE005-STANDIN"
 
-    ''' <summary>The program's start (frmMain's Load: databases, registry), unless it has run.</summary>
-    Friend Sub Started()
-        If cnConfig.ConnectionString = "" Then
-            Dim main = DefaultForm("frmMain")
-            CallPrivate(main, "frmMain_Load", main, EventArgs.Empty)
-        End If
-    End Sub
-
     ''' <summary>Locale France with no stored cart, so the next AddToCart creates one.</summary>
     Friend Sub FreshCart()
         gPrefs.Locale = "webservices.amazon.fr"

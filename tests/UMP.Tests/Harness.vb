@@ -57,6 +57,11 @@ Public Module Harness
            End Sub)
     End Sub
 
+    ''' <summary>The program's start, unless it has already run in this test run.</summary>
+    Public Sub EnsureStarted()
+        If cnConfig.ConnectionString = "" Then StartProgram()
+    End Sub
+
     ''' <summary>Closes the program's three shared connections where they are open.</summary>
     Public Sub CloseConnections()
         Ui(Sub()

@@ -140,7 +140,7 @@ Public Class PlaybackTests
         Dim main As Object = Nothing
         Ui(Sub()
                main = DefaultForm("frmMain")
-               If Not File.Exists(Path.Combine(Application.StartupPath, "data", "UMPF.dat")) Then CallPrivate(main, "frmMain_Load", main, EventArgs.Empty)
+               EnsureStarted()
                UMP.DataAccess.ValidatePartNewsgroup("alt.binaries.sounds.mp3.jazz")
            End Sub)
         ' In the catalog as the update leaves it: a song in two parts on the server (those of c523.mp3)

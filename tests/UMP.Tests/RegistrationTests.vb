@@ -10,7 +10,7 @@ Public Class RegistrationTests
     <Fact>
     Public Sub RegistrationIsSentRefusedAndTheCopyStaysUnregistered()
         Ui(Sub()
-               Started()
+               EnsureStarted()
                Dim dialog As New UMP.NNTPConfig
                dialog.Show()
                Try
@@ -36,7 +36,7 @@ Public Class RegistrationTests
     <Fact>
     Public Sub UnregisteredCopyDoesNotPlayASongFromTheCache()
         Ui(Sub()
-               Started()
+               EnsureStarted()
                gPrefs.Reverse = False
                Dim folder = Path.Combine(gPrefs.Library.Replace("\"c, "/"c), "Square Root", "Low End")
                Directory.CreateDirectory(folder)

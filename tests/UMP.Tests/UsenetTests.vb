@@ -10,21 +10,12 @@ Public Class UsenetTests
     Private Shared imported As Boolean
     Private Shared firstImportApplied As Boolean
 
-    ''' <summary>Runs frmMain's Load once, unless another test already made the databases.</summary>
-    Private Shared Sub Start()
-        If File.Exists(Path.Combine(Application.StartupPath, "data", "UMPF.dat")) Then Return
-        Ui(Sub()
-               Dim main = DefaultForm("frmMain")
-               CallPrivate(main, "frmMain_Load", main, EventArgs.Empty)
-           End Sub)
-    End Sub
-
     ''' <summary>
     ''' Saves the stand-in's account (or none) as the settings dialog does, runs the body, then puts
     ''' back the settings and locale that were there.
     ''' </summary>
     Private Shared Sub WithAccount(ByVal saved As Boolean, ByVal body As Action)
-        Start()
+        EnsureStarted()
         Dim before = Query("UMPConfig", "SELECT * FROM [Configuration]")
         Dim locale = gPrefs.Locale
         Ui(Sub()
