@@ -47,7 +47,6 @@ Public Class frmInfo
 
         Dim myRequest As New ItemSearchRequest
         myRequest.SearchIndex = "Music"
-        myRequest.Artist = frmMain.MakeKeywords(lArtist, "ARTIST")
         myRequest.Title = frmMain.MakeKeywords(lAlbum, "ALBUM")
         myRequest.MerchantId = "All"
         myRequest.ResponseGroup = New String() {"Medium", "Offers"}
@@ -62,18 +61,24 @@ Public Class frmInfo
         lblPrice.Text = ""
         picCover.Image = My.Resources.NoImage
 
-        Try
-            Dim myResults As ItemSearchResponse = wsClient.ItemSearch(mySearch)
-            Dim oItem As Item = myResults.Items(0).Item(0)
-            lblTitle.Text = oItem.ItemAttributes.Title
-            lblArtist.Text = Join(oItem.ItemAttributes.Artist, ", ")
-            lOffer = oItem.Offers.Offer(0)
-            lblPrice.Text = lOffer.OfferListing(0).Price.FormattedPrice
-            Using myResponse As WebResponse = WebRequest.Create(oItem.MediumImage.URL).GetResponse()
-                picCover.Image = System.Drawing.Image.FromStream(myResponse.GetResponseStream())
-            End Using
-        Catch ex As Exception
-        End Try
+        ' As in frmMain.FindImage, an album that the song's artist does not find is searched for
+        ' once more with the artist VARIOUS, which is how albums of various artists are found.
+        For Each strArtist As String In {lArtist, "VARIOUS"}
+            myRequest.Artist = frmMain.MakeKeywords(strArtist, "ARTIST")
+            Try
+                Dim myResults As ItemSearchResponse = wsClient.ItemSearch(mySearch)
+                Dim oItem As Item = myResults.Items(0).Item(0)
+                lblTitle.Text = oItem.ItemAttributes.Title
+                lblArtist.Text = Join(oItem.ItemAttributes.Artist, ", ")
+                lOffer = oItem.Offers.Offer(0)
+                lblPrice.Text = lOffer.OfferListing(0).Price.FormattedPrice
+                Using myResponse As WebResponse = WebRequest.Create(oItem.MediumImage.URL).GetResponse()
+                    picCover.Image = System.Drawing.Image.FromStream(myResponse.GetResponseStream())
+                End Using
+            Catch ex As Exception
+            End Try
+            If lOffer IsNot Nothing Then Exit For
+        Next
 
         If lOffer Is Nothing Then lblPrice.Text = "This album was not found."
         btnAddToCart.Enabled = lOffer IsNot Nothing

@@ -68,8 +68,14 @@ Public Class ProductServiceTests
                    Assert.False(gCartIsEmpty)
                    Assert.Equal("B00SINE001", New UMP.AmazonCart().GetCart().Cart(0).CartItems.CartItem.Single().ASIN)
 
-                   ' The open window follows a new album.
+                   ' The open window follows a new album, found only as an album of various artists.
                    info.Artist = "Square Root"
+                   info.Album = "Tone Sampler"
+                   Assert.Equal({"Tone Sampler", "Various Artists", "$7.49"}, {"lblTitle", "lblArtist", "lblPrice"}.Select(Function(n) Ctl(info, n).Text))
+                   Assert.True(HasWhite(CType(Ctl(info, "picCover"), PictureBox).Image))
+                   CallPrivate(info, "btnAddToCart_Click", info, EventArgs.Empty)
+                   Assert.Equal({"B00SINE001", "B00TONE005"}, New UMP.AmazonCart().GetCart().Cart(0).CartItems.CartItem.Select(Function(c) c.ASIN).OrderBy(Function(a) a))
+
                    info.Album = "Low End"
                    Assert.Equal("This album was not found.", Ctl(info, "lblPrice").Text)
                    Assert.False(Ctl(info, "btnAddToCart").Enabled)
