@@ -148,6 +148,8 @@ Public Class DataAccess
         cnParts.Close()
         cnConn.Close()
 
+        fValidateDB = True
+
     End Function
     Public Shared Sub ValidateConfig()
 
@@ -705,7 +707,7 @@ Public Class DataAccess
         Try
             oRS.ExecuteNonQuery()
         Catch ex As Exception
-
+            MsgBox(ex.Message, MsgBoxStyle.Exclamation, "Settings Not Saved")
         End Try
 
     End Sub
@@ -761,6 +763,9 @@ Public Class DataAccess
             Exit Sub
         End Try
 
+        ' With no usable header row there is no newsgroup, and so no parts database to open.
+        If sNewsgroup = "" Then Exit Sub
+
         Index = Split(sNewsgroup, ".")
 
         For Each sItem As String In Index
@@ -795,6 +800,7 @@ Public Class DataAccess
             oParts = sArticle
 
         Catch ex As Exception
+            cn.Close()
             Exit Sub
         End Try
 

@@ -151,6 +151,7 @@ Partial Class EditFilters
         Me.lstGenre.FormattingEnabled = True
         Me.lstGenre.Location = New System.Drawing.Point(0, 0)
         Me.lstGenre.Name = "lstGenre"
+        Me.lstGenre.SelectionMode = System.Windows.Forms.SelectionMode.MultiExtended
         Me.lstGenre.Size = New System.Drawing.Size(285, 186)
         Me.lstGenre.TabIndex = 1
         '

@@ -49,14 +49,15 @@ Public Class EditFilters
 
         For Each dr As DataRow In dt.Rows
             ' Trailing NUL characters are trimmed so the type compares equal to the literals
-            ' below; a row with any other type is skipped.
+            ' below; a row with any other type is skipped. The description is kept as stored, so
+            ' a delete matches its row; the lists draw it without trailing NULs.
             Select Case dr("FilterType").ToString.TrimEnd(Chr(0))
                 Case "ALBUM"
-                    lstAlbums.Items.Add(dr("Description").ToString.TrimEnd(Chr(0)))
+                    lstAlbums.Items.Add(dr("Description").ToString)
                 Case "ARTIST"
-                    lstArtist.Items.Add(dr("Description").ToString.TrimEnd(Chr(0)))
+                    lstArtist.Items.Add(dr("Description").ToString)
                 Case "GENRE"
-                    lstGenre.Items.Add(dr("Description").ToString.TrimEnd(Chr(0)))
+                    lstGenre.Items.Add(dr("Description").ToString)
             End Select
         Next
 
@@ -97,11 +98,12 @@ Public Class EditFilters
                 .Connection = cnConn
             End With
             Try
-                ' A failed delete is ignored and the entry is still taken off the list, so the
-                ' list shows the result of the attempt, not of the database.
+                ' A failed delete is shown and ends the removal, so the entry stays on the list
+                ' as it stays in the database.
                 Cmd.ExecuteNonQuery()
             Catch ex As Exception
-
+                MsgBox(ex.Message, MsgBoxStyle.Exclamation, "Remove Items")
+                Exit While
             End Try
             ' Only the first pass sets InsSel, from the lowest selected index: one row above it,
             ' or 0. With rows 3, 5 and 6 of 10 selected, InsSel is 2 and row 2 is selected among
@@ -136,9 +138,6 @@ Public Class EditFilters
     ''' </summary>
     Private Sub lstArtist_DrawItem(ByVal sender As Object, ByVal e As DrawItemEventArgs) Handles lstArtist.DrawItem
 
-        'Used to make the color of selected items darker
-        Dim highlightBrush As Brush = New SolidBrush(Color.FromArgb(169, 183, 201))
-
         ' Draw the background of the ListBox control for each item.
         e.DrawBackground()
         ' The list raises DrawItem with index -1 when it has no entries; only the background is
@@ -147,12 +146,15 @@ Public Class EditFilters
 
         ' If the item is selected, fill it with the darker highlight color.
         If (e.State And DrawItemState.Selected) = DrawItemState.Selected Then
-            e.Graphics.FillRectangle(highlightBrush, e.Bounds)
+            'Used to make the color of selected items darker
+            Using highlightBrush As New SolidBrush(Color.FromArgb(169, 183, 201))
+                e.Graphics.FillRectangle(highlightBrush, e.Bounds)
+            End Using
         End If
 
         ' Draw the current item text
         Using foreBrush As New SolidBrush(e.ForeColor)
-            e.Graphics.DrawString(lstArtist.GetItemText(lstArtist.Items(e.Index)), e.Font, foreBrush, e.Bounds)
+            e.Graphics.DrawString(lstArtist.GetItemText(lstArtist.Items(e.Index)).TrimEnd(Chr(0)), e.Font, foreBrush, e.Bounds)
         End Using
         e.DrawFocusRectangle()
 
@@ -160,21 +162,21 @@ Public Class EditFilters
 
     Private Sub lstAlbums_DrawItem(ByVal sender As Object, ByVal e As DrawItemEventArgs) Handles lstAlbums.DrawItem
 
-        'Used to make the color of selected items darker
-        Dim highlightBrush As Brush = New SolidBrush(Color.FromArgb(169, 183, 201))
-
         ' Draw the background of the ListBox control for each item.
         e.DrawBackground()
         If e.Index < 0 Then Exit Sub
 
         ' If the item is selected, fill it with the darker highlight color.
         If (e.State And DrawItemState.Selected) = DrawItemState.Selected Then
-            e.Graphics.FillRectangle(highlightBrush, e.Bounds)
+            'Used to make the color of selected items darker
+            Using highlightBrush As New SolidBrush(Color.FromArgb(169, 183, 201))
+                e.Graphics.FillRectangle(highlightBrush, e.Bounds)
+            End Using
         End If
 
         ' Draw the current item text
         Using foreBrush As New SolidBrush(e.ForeColor)
-            e.Graphics.DrawString(lstAlbums.GetItemText(lstAlbums.Items(e.Index)), e.Font, foreBrush, e.Bounds)
+            e.Graphics.DrawString(lstAlbums.GetItemText(lstAlbums.Items(e.Index)).TrimEnd(Chr(0)), e.Font, foreBrush, e.Bounds)
         End Using
         e.DrawFocusRectangle()
 
@@ -182,21 +184,21 @@ Public Class EditFilters
 
     Private Sub lstGenre_DrawItem(ByVal sender As Object, ByVal e As DrawItemEventArgs) Handles lstGenre.DrawItem
 
-        'Used to make the color of selected items darker
-        Dim highlightBrush As Brush = New SolidBrush(Color.FromArgb(169, 183, 201))
-
         ' Draw the background of the ListBox control for each item.
         e.DrawBackground()
         If e.Index < 0 Then Exit Sub
 
         ' If the item is selected, fill it with the darker highlight color.
         If (e.State And DrawItemState.Selected) = DrawItemState.Selected Then
-            e.Graphics.FillRectangle(highlightBrush, e.Bounds)
+            'Used to make the color of selected items darker
+            Using highlightBrush As New SolidBrush(Color.FromArgb(169, 183, 201))
+                e.Graphics.FillRectangle(highlightBrush, e.Bounds)
+            End Using
         End If
 
         ' Draw the current item text
         Using foreBrush As New SolidBrush(e.ForeColor)
-            e.Graphics.DrawString(lstGenre.GetItemText(lstGenre.Items(e.Index)), e.Font, foreBrush, e.Bounds)
+            e.Graphics.DrawString(lstGenre.GetItemText(lstGenre.Items(e.Index)).TrimEnd(Chr(0)), e.Font, foreBrush, e.Bounds)
         End Using
         e.DrawFocusRectangle()
 
@@ -226,7 +228,8 @@ Public Class EditFilters
             Try
                 Cmd.ExecuteNonQuery()
             Catch ex As Exception
-
+                MsgBox(ex.Message, MsgBoxStyle.Exclamation, "Remove Items")
+                Exit While
             End Try
             If InsSel = -1 Then
                 If lstArtist.SelectedIndex - 1 > -1 Then
@@ -258,11 +261,11 @@ Public Class EditFilters
 
         If cnConn.State = ConnectionState.Closed Then cnConn.Open()
 
-        ' lstGenre keeps the default single selection mode, so this loop runs at most once.
+        ' As for albums, each pass deletes and removes the last selected entry.
         While lstGenre.SelectedItems.Count > 0
             With Cmd
                 .Parameters.Clear()
-                .Parameters.AddWithValue("@Description", lstGenre.SelectedItem.ToString)
+                .Parameters.AddWithValue("@Description", lstGenre.SelectedItems(lstGenre.SelectedItems.Count - 1).ToString)
                 .CommandText = StrSQL
                 .CommandType = CommandType.Text
                 .Connection = cnConn
@@ -270,7 +273,8 @@ Public Class EditFilters
             Try
                 Cmd.ExecuteNonQuery()
             Catch ex As Exception
-
+                MsgBox(ex.Message, MsgBoxStyle.Exclamation, "Remove Items")
+                Exit While
             End Try
             If InsSel = -1 Then
                 If lstGenre.SelectedIndex - 1 > -1 Then
@@ -279,7 +283,7 @@ Public Class EditFilters
                     InsSel = 0
                 End If
             End If
-            lstGenre.Items.Remove(lstGenre.SelectedItem)
+            lstGenre.Items.Remove(lstGenre.SelectedItems(lstGenre.SelectedItems.Count - 1))
         End While
 
         If InsSel > -1 And lstGenre.Items.Count > 0 Then
@@ -335,11 +339,13 @@ Public Class EditFilters
         Try
             Cmd.ExecuteNonQuery()
         Catch ex As Exception
-
+            MsgBox(ex.Message, MsgBoxStyle.Exclamation, "Remove Items")
+            Cmd.Dispose()
+            Exit Sub
         End Try
 
 
-        ' The list is emptied whether or not the delete succeeded.
+        ' The list is emptied only once the delete succeeded.
         Select Case TabControl1.SelectedIndex
             Case 0
                 lstArtist.Items.Clear()

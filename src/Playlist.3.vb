@@ -222,7 +222,8 @@ Partial Public Class Playlist
         Dim oTable As New DataTable
         oSQLStatement = ""
         Dim oFilters, oFavorites, oFilterDate As String
-        ' These fragments carry their own leading AND and are placed straight after gWhere.
+        ' These fragments carry their own leading AND and are placed straight after gWhere; after a
+        ' bare "WHERE " the first one loses it below.
         oFilters = " AND ([Headers].[Artist] NOT IN (SELECT [Filtered].[Description] FROM [Filtered] WHERE [Filtered].[FilterType] = 'ARTIST') AND [Headers].[Album] NOT IN (SELECT [Filtered].[Description] FROM [Filtered] WHERE [Filtered].[FilterType] = 'ALBUM') " & _
         "AND [Headers].[Genre] NOT IN (SELECT [Filtered].[Description] FROM [Filtered] WHERE [Filtered].[FilterType] = 'GENRE')) "
 
@@ -263,6 +264,8 @@ Partial Public Class Playlist
                 oSQLStatement = "SELECT [SongTitle], [Artist], [Album], [Genre], [Year], [Various], [Track] FROM [Headers] " & gWhere & oFavorites & oFilters & oFilterDate & " GROUP BY [SongTitle], [Artist], " & _
                 "[Album], [Genre], [Year], [Various], [Track] HAVING [Genre]= @Genre ORDER BY [Artist], [Year], [Album], [Track]"
         End Select
+        ' A bare gWhere ("WHERE ", no newsgroup clause) takes the first fragment without its AND.
+        oSQLStatement = oSQLStatement.Replace("WHERE  AND ", "WHERE ")
 
         If oPlayAll = 0 Then
             lContextMenu = menuSongs

@@ -240,6 +240,8 @@ Partial Public Class Playlist
                             " GROUP BY [SongTitle], [Artist], [Album], [Genre], [Year], [Various], [Track]" & _
                             " HAVING [SongTitle] LIKE @Song ORDER BY [Artist], [Year], [Album], [Track]"
         End Select
+        ' A bare gWhere ("WHERE ", no newsgroup clause) takes the first fragment without its AND.
+        mSQL = mSQL.Replace("WHERE  AND ", "WHERE ")
 
         DataGridView1.ClearSelection()
         DataGridView1.ContextMenuStrip = menuSongs

@@ -69,7 +69,8 @@ Partial Public Class Playlist
         Dim mySR As StreamReader
         Dim lCounter As Integer = -1, lSelectedRow As Integer = -1
 
-        aPlaylists = Directory.GetFiles(Application.StartupPath & "\playlist", "*.upl")
+        ' A missing playlist folder lists no playlists.
+        aPlaylists = If(Directory.Exists(Application.StartupPath & "\playlist"), Directory.GetFiles(Application.StartupPath & "\playlist", "*.upl"), New String() {})
 
         DataGridView1.DataSource = BindingSource1
         BindingSource1.DataSource = Nothing
@@ -170,8 +171,10 @@ Partial Public Class Playlist
         Dim cCurrentSong As String, cUpSong As String
         Dim muPlay As UMPPlayList
 
+        ' The first row has no row above it: with it selected nothing moves, as the menu means.
+        If DataGridView1.Rows(0).Selected Then Exit Sub
+
         For Each row As DataGridViewRow In DataGridView1.SelectedRows
-            ' Requires the row not to be the first, or index -1 is used.
             cCurrentSong = row.Index : cUpSong = row.Index - 1
             muPlay = gNowPlaying.Item(row.Index)
             gNowPlaying.Item(row.Index) = gNowPlaying.Item(row.Index - 1)
@@ -214,9 +217,11 @@ Partial Public Class Playlist
         Dim cCurrentSong As String, cDownSong As String
         Dim dTemp As Object
 
+        ' The last row has no row below it: with it selected nothing moves, as the menu means.
+        If DataGridView1.Rows(DataGridView1.Rows.Count - 1).Selected Then Exit Sub
+
         For Each row As DataGridViewRow In DataGridView1.SelectedRows
 
-            ' Requires the row not to be the last, or an index past the end is used.
             cCurrentSong = row.Index : cDownSong = row.Index + 1
             dTemp = gNowPlaying.Item(row.Index)
             gNowPlaying.Item(row.Index) = gNowPlaying.Item(row.Index + 1)
@@ -328,8 +333,8 @@ Partial Public Class Playlist
         Do
             response = InputBox("Enter the name you want to save this playlist as...", "Save Playlist As...", "")
 
-            ' An empty entry or a cancelled InputBox both return "", which ends the save.
-            If response = "" Then Exit Sub
+            ' An empty or blank entry or a cancelled InputBox ends the save.
+            If Trim(response) = "" Then Exit Sub
             sFile = Application.StartupPath & "\playlist\" & Trim(response) & ".upl"
             If File.Exists(sFile) Then
                 sResponse = MsgBox("You already have a playlist by that name. Do you want to overwrite that playlist?", MsgBoxStyle.Exclamation + MsgBoxStyle.YesNoCancel + MsgBoxStyle.DefaultButton2, "Playlist Exists")
@@ -351,8 +356,14 @@ Partial Public Class Playlist
         Dim lIndex As Integer
 
         sFile = Application.StartupPath & "\playlist\" & Trim(oName) & ".upl"
-        ' FileMode.Create truncates an existing file, so the playlist is written whole.
-        fs = New FileStream(sFile, FileMode.Create, FileAccess.Write)
+        ' FileMode.Create truncates an existing file, so the playlist is written whole. A name that
+        ' is no file name (a path separator, say) is refused with the reason.
+        Try
+            fs = New FileStream(sFile, FileMode.Create, FileAccess.Write)
+        Catch ex As Exception
+            MsgBox(ex.Message, MsgBoxStyle.Exclamation, "Save Playlist")
+            Exit Sub
+        End Try
         sw = New StreamWriter(fs)
 
         ' File format: a "UMP!" header line, then one line per song as Artist TAB Album TAB

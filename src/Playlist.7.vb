@@ -17,12 +17,12 @@ Partial Public Class Playlist
             ' and its later rows then show the wrong playlists.
             row.DataBoundItem.Delete()
 
-            ' Any exception from the delete is swallowed; the row has already left the grid by
-            ' this point.
+            ' The row has already left the grid by this point, so a failed delete is shown; the
+            ' playlist is listed again next time.
             Try
                 IO.File.Delete(lSelectedPlaylistItem)
             Catch ex As Exception
-
+                MsgBox(ex.Message, MsgBoxStyle.Exclamation, "Remove Playlist")
             End Try
         Next
     End Sub
@@ -36,8 +36,9 @@ Rename:
             Dim lRemovedIndex As Integer = row.Index
             Dim lOriginalPlaylist As String = Application.StartupPath + "\playlist\" + row.DataBoundItem("Playlist").ToString.TrimEnd(vbNullChar) + ".upl"
 
-            ' InputBox returns "" on Cancel, so Cancel or an empty entry leaves the row unrenamed.
-            If lNewPlaylist <> "" Then
+            ' InputBox returns "" on Cancel, so Cancel or an empty or blank entry leaves the row
+            ' unrenamed.
+            If Trim(lNewPlaylist) <> "" Then
                 Dim lNewPlaylistPath As String = Application.StartupPath + "\playlist\" + Trim(lNewPlaylist) + ".upl"
                 If IO.File.Exists(lNewPlaylistPath) Then
                     If MsgBox("A Playlist with that name already exists. Do you want to try again?", MsgBoxStyle.Question + MsgBoxStyle.YesNo, "Rename Playlist") = MsgBoxResult.Yes Then
@@ -45,8 +46,13 @@ Rename:
                     End If
                 Else
                     ' RenameFile takes a bare file name, not a path, so the file stays in the
-                    ' playlist folder.
-                    My.Computer.FileSystem.RenameFile(lOriginalPlaylist, Trim(lNewPlaylist) + ".upl")
+                    ' playlist folder; a name that is no file name is refused with the reason.
+                    Try
+                        My.Computer.FileSystem.RenameFile(lOriginalPlaylist, Trim(lNewPlaylist) + ".upl")
+                    Catch ex As Exception
+                        MsgBox(ex.Message, MsgBoxStyle.Exclamation, "Rename Playlist")
+                        Continue For
+                    End Try
                     ' The row still holds the old name here, so this check has to stay ahead of
                     ' the GetPlaylistList call.
                     If lCurrentPlaylist = row.DataBoundItem("Playlist").ToString.TrimEnd(vbNullChar) Then

@@ -29,8 +29,8 @@ Public Class SelectPlaylist
 
     Private Sub SelectPlaylist_Load(ByVal sender As Object, ByVal e As EventArgs) Handles MyBase.Load
         Dim lPlaylistFile As String
-        ' GetFiles throws if the playlist folder does not exist.
-        Dim FileArray As String() = IO.Directory.GetFiles(Application.StartupPath + "\playlist", "*.upl")
+        ' A missing playlist folder lists no playlists.
+        Dim FileArray As String() = If(IO.Directory.Exists(Application.StartupPath + "\playlist"), IO.Directory.GetFiles(Application.StartupPath + "\playlist", "*.upl"), New String() {})
         Dim FileReader As IO.StreamReader
         Dim sLine As String = ""
         Dim lArrayPath As String()

@@ -81,13 +81,17 @@ Public Class DatabaseTests
         Header(5200701, "Db Left", "Db Right", "Db Song", 128, False)
         Header(5200702, "Db Right", "Db Left", "Db Song", 320, False)
         Header(5200703, "Db Left", "Db Right", "Db Song", 320, True)
-        Dim parts As String = "", ng As String = ""
+        Header(5200704, "Db Left", "Db Right", "Db Gone", 320, True)
+        Dim parts As String = "", ng As String = "", goneParts As String = "", goneNg As String = ""
         Ui(Sub()
                DataAccess.ValidatePartNewsgroup(Jazz)
                ' Artist, album and title go to @Artist, @Album and @SongTitle only by their order.
                DataAccess.GetFileInfo(New UMP.UMPPlayList With {.Artist = "Db Left", .Album = "Db Right", .SongTitle = "Db Song"}, parts, ng)
                DataAccess.MarkAsSaved(parts, ng)
+               ' A song with no usable header row has no parts and no newsgroup database to open.
+               DataAccess.GetFileInfo(New UMP.UMPPlayList With {.Artist = "Db Left", .Album = "Db Right", .SongTitle = "Db Gone"}, goneParts, goneNg)
            End Sub)
+        Assert.Equal("", goneParts & goneNg)
         ' 5200703 has the better bit rate, but is marked DoNotUse.
         Assert.Equal("5200701", parts)
         Assert.Equal(Jazz, ng)

@@ -224,6 +224,26 @@ Public Class LibraryTests
     End Sub
 
     <Fact>
+    Public Sub WithABareNewsgroupClauseSongsAndSearchesStillList()
+        Dim pl = Fresh()
+        Dim kept = gWhere
+        Try
+            Ui(Sub()
+                   ' As the program leaves gWhere when no newsgroup answered.
+                   gWhere = "WHERE "
+                   Tree(pl).SelectedNode = Node(pl, "Artist", "Ada Lake", "Quiet Hours")
+                   Assert.Equal({"Morning Fog", "Blue Moon", "Dust"}, Column(pl, "SongTitle"))
+                   Part(Of ComboBox)(pl, "cboSearch").SelectedItem = "Album"
+                   Part(Of TextBox)(pl, "txtSearch").Text = "quiet hours"
+                   CallPrivate(pl, "btnSearch_Click", pl, EventArgs.Empty)
+                   Assert.Equal({"Morning Fog", "Blue Moon", "Dust"}, Column(pl, "SongTitle"))
+               End Sub)
+        Finally
+            gWhere = kept
+        End Try
+    End Sub
+
+    <Fact>
     Public Sub EachSearchModeMatchesItsOwnField()
         Dim pl = Fresh()
         Ui(Sub()

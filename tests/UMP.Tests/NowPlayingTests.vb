@@ -92,6 +92,13 @@ Public Class NowPlayingTests
                Assert.Equal(Titles(), GridTitles(pl))
                Assert.Equal(1, PlayIndex())
                Assert.Equal(PlaybackState.Paused, wavePlayer.PlaybackState)
+               ' The first row goes no higher and the last no lower.
+               ShowQueue(pl, 0)
+               Pick(pl, "menuNowPlayingMoveUp_Click")
+               ShowQueue(pl, 1)
+               Pick(pl, "menuNowPlayingMoveDown_Click")
+               Assert.Equal({"e330.mp3", "c262.mp3"}, Titles())
+               Assert.Equal(1, PlayIndex())
            End Sub)
     End Sub
 

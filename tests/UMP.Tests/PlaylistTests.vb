@@ -118,7 +118,34 @@ Public Class PlaylistTests
                Answering(Typing("Taken"), Sub() RowMenu(pl, Column(pl, "Playlist").IndexOf("Spare"), "menuPlaylistRename"), DialogResult.No)
                Assert.True(File.Exists(PlaylistFile("Spare")))
                Assert.Equal({"UMP!"}, Lines("Taken"))
+
+               ' A name with a path separator is refused, with the reason, by Rename and by Save As.
+               Dim refused = Answering(Typing("Spare/Two"), Sub() RowMenu(pl, Column(pl, "Playlist").IndexOf("Spare"), "menuPlaylistRename"), DialogResult.OK)
+               Assert.Equal("Rename Playlist", refused.Single().Split(":"c)(0))
+               Assert.True(File.Exists(PlaylistFile("Spare")))
+               refused = Answering(Typing("Spare/Two"), Sub() CallPrivate(pl, "menuNowPlayingSaveAs_Click", pl, EventArgs.Empty), DialogResult.OK)
+               Assert.Equal("Save Playlist", refused.Single().Split(":"c)(0))
+               Assert.NotEqual("Save Playlist: Playlist was saved.", refused.Single())
            End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub WithNoPlaylistFolderNoPlaylistIsListedOrOffered()
+        Dim folder = Path.Combine(Application.StartupPath, "playlist")
+        Directory.Move(folder, folder & "-away")
+        Try
+            ' The library window opens on its Playlists node.
+            Dim pl = Fresh()
+            Ui(Sub()
+                   Assert.Empty(Column(pl, "Playlist"))
+                   Dim dialog = DefaultForm("SelectPlaylist")
+                   CallPrivate(dialog, "SelectPlaylist_Load", dialog, EventArgs.Empty)
+                   Assert.False(CType(GetField(dialog, "_btnOk"), Button).Enabled)
+                   dialog.Dispose()
+               End Sub)
+        Finally
+            Directory.Move(folder & "-away", folder)
+        End Try
     End Sub
 
     <Fact>
