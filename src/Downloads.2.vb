@@ -89,13 +89,21 @@ Partial Public Class Downloads
         If gWhere = "WHERE " Then gWhere = ""
         GetConfigData()
 
+        ' On a failure the list is emptied again, so that a later call tries once more.
         If TryConnect(gConfig.Provider, gConfig.Port) = False Then
+            Disconnect()
+            gLoadedNewsgroups.Clear()
             Exit Sub
         End If
 
-        'authenticate user if username is not empty
-        If SendUsername(gConfig.UserName) = False Then Exit Sub
-        If SendPassword(gConfig.Password) = False Then Exit Sub
+        'authenticate user if username and password are not empty
+        If gConfig.UserName <> "" And gConfig.Password <> "" Then
+            If SendUsername(gConfig.UserName) = False OrElse SendPassword(gConfig.Password) = False Then
+                Disconnect()
+                gLoadedNewsgroups.Clear()
+                Exit Sub
+            End If
+        End If
         ' When the progress bar is already showing, another operation is using it and it is
         ' left alone.
         If frmMain.pgsProgress.Visible Then forceGroup = False

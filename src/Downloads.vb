@@ -33,10 +33,13 @@ Partial Public Class Downloads
         i = 1
 
         ' Each step needs the previous one to have succeeded; a failure jumps straight to the
-        ' cleanup label.
+        ' cleanup label. A server that needs no login, with no username or password set, is not
+        ' sent one, as in TestNNTP.
         If TryConnect(gConfig.Provider, gConfig.Port) = False Then GoTo CloseConnection
-        If SendUsername(gConfig.UserName) = False Then GoTo CloseConnection
-        If SendPassword(gConfig.Password) = False Then GoTo CloseConnection
+        If gConfig.UserName <> "" And gConfig.Password <> "" Then
+            If SendUsername(gConfig.UserName) = False Then GoTo CloseConnection
+            If SendPassword(gConfig.Password) = False Then GoTo CloseConnection
+        End If
         If SetGroup(oNewsGroup) = False Then GoTo CloseConnection
 
         ' The part count is reported negated, set apart from the positive per-part progress
@@ -512,9 +515,9 @@ errHandler:
             bytesSize = strRemote.Read(downBuffer, 0, 2048)
             Response = Encoding.ASCII.GetString(downBuffer, 0, bytesSize)
 
-            ' Only a 200 greeting is accepted; a reply under three characters throws and also
-            ' returns False.
-            If Not Response.Substring(0, 3) = "200" Then
+            ' Only a 200 or 201 (no posting) greeting is accepted; a reply under three characters
+            ' throws and also returns False.
+            If Not (Response.Substring(0, 3) = "200" Or Response.Substring(0, 3) = "201") Then
                 Return False
             End If
         Catch ex As Exception
@@ -538,7 +541,8 @@ errHandler:
         While InlineAssignHelper(bytesSize, strRemote.Read(downBuffer, 0, downBuffer.Length)) > 0
             NewChunk = Encoding.ASCII.GetString(downBuffer, 0, bytesSize)
             Response = Response & NewChunk
-            If NewChunk.Substring(NewChunk.Length - 5, 5) = vbCrLf & "." & vbCrLf Then
+            ' The closing "\r\n.\r\n" may be split over the last two reads.
+            If Right(Response, 5) = vbCrLf & "." & vbCrLf Then
                 ' Removing the last three characters drops ".\r\n". Lines are then split on
                 ' LF, so each one keeps its trailing CR.
                 Response = Response.Substring(0, Response.Length - 3)
@@ -602,7 +606,7 @@ errHandler:
     End Function
 
     ''' <summary>
-    ''' Logs off the previously connected news server.
+    ''' Logs off the previously connected news server and closes the connection.
     ''' </summary>
     ''' <remarks></remarks>
     Private Sub Disconnect()
@@ -621,6 +625,7 @@ errHandler:
             Response = Encoding.ASCII.GetString(downBuffer, 0, bytesSize)
         Catch ex As Exception
         End Try
+        If nntpClient IsNot Nothing Then nntpClient.Close()
     End Sub
 
     ''' <summary>
@@ -695,8 +700,9 @@ errHandler:
 
                 Me.NewChunk = System.Text.Encoding.ASCII.GetString(downBuffer, 0, bytesSize)
 
-                ' 423 means there is no such article in the current group.
-                If Left(Me.NewChunk, 3) = "423" Then
+                ' Only a 222 status opens the body; any other, such as 423 (no such article in the
+                ' group), is a one-line error with no closing line. Later reads are body data.
+                If LastChunk = "" And Left(Me.NewChunk, 3) <> okay Then
                     Return False
                 End If
 
@@ -771,7 +777,7 @@ errHandler:
 
                 ' The first chunk opens with the 222 status line; every byte up to and
                 ' including its first LF is skipped.
-                If Left(Me.NewChunk, 3) = okay And pos = 0 Then
+                If Left(Me.NewChunk, 3) = okay And LastChunk = "" Then
                     pos = 0
                     Do While pos < bytesSize
                         If pos < InStr(NewChunk, vbLf) Then
@@ -845,12 +851,12 @@ errHandler:
 
     ''' <summary>
     ''' Connects and checks the account. Without both a username and a password, it only checks
-    ''' that HELP is not refused with 480. The connection is closed only when every step
-    ''' succeeds.
+    ''' that HELP is not refused with 480. The connection is closed on every path.
     ''' </summary>
     Public Function TestNNTP(ByVal oServer As String, ByVal oPort As Integer, ByVal oUsername As String, ByVal oPassword As String) As Boolean
         'connect to server
         If TryConnect(oServer, oPort) = False Then
+            Disconnect()
             Return False
         End If
 
@@ -858,13 +864,16 @@ errHandler:
         If (oUsername = "") Or (oPassword = "") Then
             'second, send the testing connection then display the results
             If SendTest() = False Then
+                Disconnect()
                 Return False
             End If
         Else
             If SendUsername(oUsername) = False Then
+                Disconnect()
                 Return False
             End If
             If SendPassword(oPassword) = False Then
+                Disconnect()
                 Return False
             End If
         End If

@@ -20,9 +20,17 @@ Public Class UpdateData
 #Region "Public Procedures"
 
     Public Sub CheckUpdates()
-        If Not TryConnect(gConfig.Provider, gConfig.Port) Then Exit Sub
-        If Not SendUsername(gConfig.UserName) Then Exit Sub
-        If Not SendPassword(gConfig.Password) Then Exit Sub
+        If Not TryConnect(gConfig.Provider, gConfig.Port) Then
+            lIcon.Visible = False
+            Exit Sub
+        End If
+        If gConfig.UserName <> "" And gConfig.Password <> "" Then
+            If Not SendUsername(gConfig.UserName) OrElse Not SendPassword(gConfig.Password) Then
+                Disconnect()
+                lIcon.Visible = False
+                Exit Sub
+            End If
+        End If
 
         SearchHeaderList()
         Disconnect()
@@ -347,9 +355,11 @@ Public Class UpdateData
 
                 For Each RW_LogData In DT_LogData.Rows
 
-                    If Not TryConnect(gConfig.Provider, gConfig.Port) Then Exit Sub
-                    If Not SendUsername(gConfig.UserName) Then Exit Sub
-                    If Not SendPassword(gConfig.Password) Then Exit Sub
+                    If Not TryConnect(gConfig.Provider, gConfig.Port) Then Exit For
+                    If gConfig.UserName <> "" And gConfig.Password <> "" Then
+                        If Not SendUsername(gConfig.UserName) Then Exit For
+                        If Not SendPassword(gConfig.Password) Then Exit For
+                    End If
 
                     UpdCounter = New Collection
                     lCounter = lCounter + 1
@@ -361,6 +371,7 @@ Public Class UpdateData
                         StrUID = ""
 
                         If FetchArticle(CType(RW_LogData("ArticleNumber").ToString.TrimEnd(Chr(0)), Integer), StrUID) = False Then
+                            Disconnect()
                             Continue For
                         End If
 
@@ -886,13 +897,14 @@ Public Class UpdateData
     Private Function TryConnect(ByVal oServer As String, ByVal oPort As Integer) As Boolean
 
         Try
+            If tcpClient IsNot Nothing Then tcpClient.Close()
             tcpClient = New TcpClient(oServer, oPort)
             strRemote = tcpClient.GetStream()
 
             bytesSize = strRemote.Read(downBuffer, 0, 2048)
             Response = System.Text.Encoding.ASCII.GetString(downBuffer, 0, bytesSize)
 
-            If Response.Substring(0, 3) <> "200" Then
+            If Response.Substring(0, 3) <> "200" And Response.Substring(0, 3) <> "201" Then
                 Return False
             End If
 
@@ -991,6 +1003,8 @@ Public Class UpdateData
 
         End Try
 
+        tcpClient.Close()
+
     End Sub
 
     Private firstID As Integer
@@ -1053,8 +1067,8 @@ Public Class UpdateData
                 LastBreak.Clear()
                 NewChunk = System.Text.Encoding.ASCII.GetString(downBuffer, 0, bytesSize)
 
-                If Left(NewChunk, 3) = "423" Then
-                    'Article not found on server.  Exit and move on.
+                If LastChunk = "" And Left(NewChunk, 3) <> "222" Then
+                    'Article not found on server, or another error.  Exit and move on.
                     Return False
                 End If
 
@@ -1116,7 +1130,7 @@ Public Class UpdateData
                     Loop Until j < 1
                 End If
 
-                If Left(NewChunk, 3) = "222" And j = 0 Then
+                If Left(NewChunk, 3) = "222" And LastChunk = "" Then
                     j = 0
                     While j < bytesSize
                         If j >= InStr(NewChunk, vbLf) Then
