@@ -105,9 +105,10 @@ Public Class DecoderTests
     Public Sub AnOverviewWhoseLastReadIsShortIsReadWhole()
         Dim line = "181480001" & vbTab & New String("s"c, 2029)
         Ui(Sub()
-               Dim reader As New UMP.UpdateData
-               Waiting(reader, "224 o" & vbCrLf & line & vbCrLf & "." & vbCrLf)
-               Assert.Equal({"224 o" & vbCr, line & vbCr, ""}, CType(CallPrivate(reader, "GetHeaders", 181480001, 181480001), String()))
+               For Each reader In {CObj(New UMP.UpdateData), New UMP.Downloads}
+                   Waiting(reader, "224 o" & vbCrLf & line & vbCrLf & "." & vbCrLf)
+                   Assert.Equal({"224 o" & vbCr, line & vbCr, ""}, CType(CallPrivate(reader, "GetHeaders", 181480001, 181480001), String()))
+               Next
            End Sub)
     End Sub
 

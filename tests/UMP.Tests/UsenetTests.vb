@@ -119,6 +119,12 @@ Public Class UsenetTests
                                      UMP.DataAccess.FillNewsGroupList()
                                      gLoadedNewsgroups.Clear()
                                      gWhere = Nothing
+                                     ' A first call whose login is refused leaves the groups to the next one.
+                                     gConfig.Password = "wrong"
+                                     UMP.DataAccess.UpdateConfigData()
+                                     Call New UMP.Downloads().UpdateNewsgroupData()
+                                     gConfig.Password = Environment.GetEnvironmentVariable("UMP_NNTP_PASSWORD")
+                                     UMP.DataAccess.UpdateConfigData()
                                      Call New UMP.Downloads().UpdateNewsgroupData()
                                  End Sub)
                           End Sub)
