@@ -89,10 +89,12 @@ Partial Public Class Downloads
         If gWhere = "WHERE " Then gWhere = ""
         GetConfigData()
 
-        ' On a failure the list is emptied again, so that a later call tries once more.
+        ' On a failure the list is emptied again, so that a later call tries once more, and
+        ' gWhere keeps the bare "WHERE " placeholder for no reachable group.
         If TryConnect(gConfig.Provider, gConfig.Port) = False Then
             Disconnect()
             gLoadedNewsgroups.Clear()
+            If gWhere = "" Then gWhere = "WHERE "
             Exit Sub
         End If
 
@@ -101,6 +103,7 @@ Partial Public Class Downloads
             If SendUsername(gConfig.UserName) = False OrElse SendPassword(gConfig.Password) = False Then
                 Disconnect()
                 gLoadedNewsgroups.Clear()
+                If gWhere = "" Then gWhere = "WHERE "
                 Exit Sub
             End If
         End If

@@ -119,10 +119,11 @@ Public Class UsenetTests
                                      UMP.DataAccess.FillNewsGroupList()
                                      gLoadedNewsgroups.Clear()
                                      gWhere = Nothing
-                                     ' A first call whose login is refused leaves the groups to the next one.
+                                     ' A first call whose login is refused leaves the groups to the next one, and no group clause.
                                      gConfig.Password = "wrong"
                                      UMP.DataAccess.UpdateConfigData()
                                      Call New UMP.Downloads().UpdateNewsgroupData()
+                                     Assert.Equal("WHERE ", gWhere)
                                      gConfig.Password = Environment.GetEnvironmentVariable("UMP_NNTP_PASSWORD")
                                      UMP.DataAccess.UpdateConfigData()
                                      Call New UMP.Downloads().UpdateNewsgroupData()
