@@ -60,8 +60,10 @@ Public Class AmazonCart
 			
 			If response IsNot Nothing Then
 				If response.Cart Is Nothing Then Exit Sub
-				' The code assumes a non-null Cart holds at least one element.
+				' The code assumes a non-null Cart holds at least one element. A reply with
+				' errors added nothing, so the cart is neither flagged nor saved.
 				Dim errors = response.Cart(0).Request.Errors
+				If errors IsNot Nothing Then Exit Sub
 				
 				Globals.gCartIsEmpty = False
 				SetCart("SAVE")
@@ -158,7 +160,7 @@ Public Class AmazonCart
 	End Function
 	''' <summary>
 	''' Replaces the in-memory ID and HMAC with the ones the service returns and persists them.
-	''' On failure the old values stay.
+	''' On failure, or a reply with errors, the old values stay.
 	''' </summary>
 	Public Sub CreateCart(ByVal oOffer As Amazon.ECS.Offer)
 		
@@ -190,6 +192,7 @@ Public Class AmazonCart
 		If response IsNot Nothing Then
 			If response.Cart Is Nothing Then Exit Sub
                Dim errors = response.Cart(0).Request.Errors
+               If errors IsNot Nothing Then Exit Sub
                lCartID = response.Cart(0).CartId
 			lHMAC = response.Cart(0).HMAC
 			Globals.gCartIsEmpty = False

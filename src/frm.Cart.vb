@@ -105,7 +105,8 @@ Public Class Cart
             lItem = amzn.GetItem(Item.ASIN)
 
             ' The display name comes from Artist first, then Creator, then Author, and falls back
-            ' to fixed text if none is present.
+            ' to fixed text if none is present. Each line starts blank, as the first one does.
+            artist = ""
             If Not lItem.Items(0).Item(0).ItemAttributes.Artist Is Nothing Then
                 If Not lItem.Items(0).Item(0).ItemAttributes.Artist(0) Is Nothing Then
                     artist = lItem.Items(0).Item(0).ItemAttributes.Artist(0)

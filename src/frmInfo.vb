@@ -72,13 +72,17 @@ Public Class frmInfo
                 lblArtist.Text = Join(oItem.ItemAttributes.Artist, ", ")
                 lOffer = oItem.Offers.Offer(0)
                 lblPrice.Text = lOffer.OfferListing(0).Price.FormattedPrice
-                Using myResponse As WebResponse = WebRequest.Create(oItem.MediumImage.URL).GetResponse()
-                    picCover.Image = System.Drawing.Image.FromStream(myResponse.GetResponseStream())
+                Using myResponse As WebResponse = WebRequest.Create(oItem.MediumImage.URL).GetResponse(),
+                      cover As System.Drawing.Image = System.Drawing.Image.FromStream(myResponse.GetResponseStream())
+                    ' A copy, since an image read from a stream needs the stream for its whole life.
+                    picCover.Image = New System.Drawing.Bitmap(cover)
                 End Using
             Catch ex As Exception
             End Try
             If lOffer IsNot Nothing Then Exit For
         Next
+        ' Abort releases the client and its channel whether the calls worked or not.
+        wsClient.Abort()
 
         If lOffer Is Nothing Then lblPrice.Text = "This album was not found."
         btnAddToCart.Enabled = lOffer IsNot Nothing

@@ -138,10 +138,11 @@ Public Class frmMain
                     Dim dspMin As Integer = 0
                     ' Whole minutes come from the text before the decimal point, so 75 seconds
                     ' shows 01:15. Minutes do not wrap at an hour, so 3665 seconds shows 61:05.
+                    ' Where the separator is not a point, the minutes are cut the same way.
                     If (InStr(ts.TotalMinutes.ToString, ".") > 0) Then
                         dspMin = CInt(Strings.Left(ts.TotalMinutes.ToString, InStr(ts.TotalMinutes.ToString, ".")))
                     Else
-                        dspMin = CInt(ts.TotalMinutes)
+                        dspMin = CInt(Fix(ts.TotalMinutes))
                     End If
                     lblDisplayTime.Text = String.Format("{0:00}:{1:00}", dspMin, ts.Seconds)
                 End If
@@ -215,6 +216,7 @@ Public Class frmMain
                 FlushMemory()
                 If FindImage(pEntry, True) <> "" Then
                     bImage = New Bitmap(FindImage(pEntry, True).Replace("\"c, Path.DirectorySeparatorChar))
+                    Me.BackgroundImage.Dispose()
                     Me.BackgroundImage = bImage
                 Else
                     Me.BackgroundImage = My.Resources.NoImage
@@ -251,6 +253,7 @@ Public Class frmMain
                 FlushMemory()
                 If FindImage(pEntry, True) <> "" Then
                     bImage = New Bitmap(FindImage(pEntry, True).Replace("\"c, Path.DirectorySeparatorChar))
+                    Me.BackgroundImage.Dispose()
                     Me.BackgroundImage = bImage
                 Else
                     Me.BackgroundImage = My.Resources.NoImage
@@ -288,6 +291,7 @@ Public Class frmMain
                     FlushMemory()
                     If FindImage(pEntry, True) <> "" Then
                         bImage = New Bitmap(FindImage(pEntry, True).Replace("\"c, Path.DirectorySeparatorChar))
+                        Me.BackgroundImage.Dispose()
                         Me.BackgroundImage = bImage
                     Else
                         Me.BackgroundImage = My.Resources.NoImage
@@ -556,6 +560,8 @@ Public Class frmMain
                         End If
                     Catch ex As Exception
                     End Try
+                    ' Abort releases the client and its channel whether the call worked or not.
+                    wsClient.Abort()
                     If strAlbumImage <> "" Then Exit For
                 Next
                 If strAlbumImage = "" And strArtist <> "VARIOUS" Then
@@ -573,35 +579,45 @@ Public Class frmMain
                 Dim MyRequest As HttpWebRequest
                 Dim MyResponse As HttpWebResponse
 
-                MyRequest = CType(WebRequest.Create(strAlbumImage), HttpWebRequest)
+                ' An image URL that answers an error, or a connection that drops, leaves the art
+                ' uncached and returns "", so the caller goes on and a later call searches again.
+                Try
+                    MyRequest = CType(WebRequest.Create(strAlbumImage), HttpWebRequest)
 
-                MyResponse = CType(MyRequest.GetResponse(), HttpWebResponse)
+                    MyResponse = CType(MyRequest.GetResponse(), HttpWebResponse)
 
-                NewImage = System.Drawing.Image.FromStream(MyResponse.GetResponseStream())
+                    NewImage = System.Drawing.Image.FromStream(MyResponse.GetResponseStream())
 
-                MyResponse.Close()
+                    MainImage = CType(NewImage, Bitmap)
+                    ' The file type follows the last three letters of the URL; BMP and GIF art is
+                    ' saved as JPEG under the .jpg name that the cache check looks for. For any
+                    ' other ending nothing is saved and "" is returned, so the art is searched for
+                    ' again on a later call.
+                    Select Case Strings.Right(strAlbumImage, 3).ToUpper
+                        Case "BMP"
+                            FindImage = Application.StartupPath & "\images\" & _
+                                ValidateFilename(oEntry.Artist) & " - " & _
+                                ValidateFilename(oEntry.Album) & ".jpg"
+                            MainImage.Save(FindImage.Replace("\"c, Path.DirectorySeparatorChar), System.Drawing.Imaging.ImageFormat.Jpeg)
+                        Case "JPG"
+                            FindImage = Application.StartupPath & "\images\" & _
+                                ValidateFilename(oEntry.Artist) & " - " & _
+                                ValidateFilename(oEntry.Album) & ".jpg"
+                            MainImage.Save(FindImage.Replace("\"c, Path.DirectorySeparatorChar), System.Drawing.Imaging.ImageFormat.Jpeg)
+                        Case "GIF"
+                            FindImage = Application.StartupPath & "\images\" & _
+                                ValidateFilename(oEntry.Artist) & " - " & _
+                                ValidateFilename(oEntry.Album) & ".jpg"
+                            MainImage.Save(FindImage.Replace("\"c, Path.DirectorySeparatorChar), System.Drawing.Imaging.ImageFormat.Jpeg)
+                    End Select
 
-                MainImage = CType(NewImage, Bitmap)
-                ' The file type follows the last three letters of the URL. For any other ending
-                ' nothing is saved and "" is returned, so the art is searched for again on a later
-                ' call.
-                Select Case Strings.Right(strAlbumImage, 3).ToUpper
-                    Case "BMP"
-                        FindImage = Application.StartupPath & "\images\" & _
-                            ValidateFilename(oEntry.Artist) & " - " & _
-                            ValidateFilename(oEntry.Album) & ".bmp"
-                        MainImage.Save(FindImage.Replace("\"c, Path.DirectorySeparatorChar), System.Drawing.Imaging.ImageFormat.Bmp)
-                    Case "JPG"
-                        FindImage = Application.StartupPath & "\images\" & _
-                            ValidateFilename(oEntry.Artist) & " - " & _
-                            ValidateFilename(oEntry.Album) & ".jpg"
-                        MainImage.Save(FindImage.Replace("\"c, Path.DirectorySeparatorChar), System.Drawing.Imaging.ImageFormat.Jpeg)
-                    Case "GIF"
-                        FindImage = Application.StartupPath & "\images\" & _
-                            ValidateFilename(oEntry.Artist) & " - " & _
-                            ValidateFilename(oEntry.Album) & ".gif"
-                        MainImage.Save(FindImage.Replace("\"c, Path.DirectorySeparatorChar), System.Drawing.Imaging.ImageFormat.Gif)
-                End Select
+                    ' The image reads from the response stream, so the stream stays open until
+                    ' the image has been saved.
+                    NewImage.Dispose()
+                    MyResponse.Close()
+                Catch ex As Exception
+                    FindImage = ""
+                End Try
             Else
                 'no image found, so save the no image picture
                 Dim NoArt As System.Drawing.Bitmap = My.Resources.NoImage

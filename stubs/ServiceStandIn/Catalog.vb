@@ -1,5 +1,6 @@
 ' Stand-in for the product service's catalog: the albums in catalog.txt, one a line, fields separated
-' by tabs: ASIN, artist, title, price (e.g. 12.99), offer listing id. Lines starting with # are comments.
+' by tabs: ASIN, artist, title, price (e.g. 12.99), offer listing id, and "no cover" for an album whose
+' picture the image host no longer has. Lines starting with # are comments.
 Imports System.IO
 
 Public Class Album
@@ -8,6 +9,7 @@ Public Class Album
     Public Title As String
     Public Price As Decimal
     Public OfferListingId As String
+    Public HasCover As Boolean
 End Class
 
 Module Catalog
@@ -19,7 +21,8 @@ Module Catalog
             If line.Trim() = "" OrElse line.StartsWith("#") Then Continue For
             Dim f As String() = line.Split(ControlChars.Tab)
             Albums.Add(New Album With {.Asin = f(0), .Artist = f(1), .Title = f(2),
-                                       .Price = Decimal.Parse(f(3), Globalization.CultureInfo.InvariantCulture), .OfferListingId = f(4)})
+                                       .Price = Decimal.Parse(f(3), Globalization.CultureInfo.InvariantCulture), .OfferListingId = f(4),
+                                       .HasCover = f.Length < 6 OrElse f(5) <> "no cover"})
         Next
         Console.WriteLine(Albums.Count & " albums in " & file)
     End Sub

@@ -1,5 +1,6 @@
 ' Stand-in for the product service's image host: serves, for the image URLs that ProductService hands
-' out (http://images.example/<ASIN>.jpg), a 300x300 JPEG drawn from the album's artist and title.
+' out (http://images.example/<ASIN>.jpg), a 300x300 JPEG drawn from the album's artist and title. An album
+' without a cover keeps its URL, which answers Not Found, as the real host does for a picture taken away.
 Imports System.Drawing.Imaging
 Imports System.IO
 
@@ -13,7 +14,7 @@ Module ImageHost
     Public Function GetImage(ByVal pathAndQuery As String) As Byte()
         If Not pathAndQuery.EndsWith(".jpg") Then Return Nothing
         Dim album As Album = Catalog.ByAsin(pathAndQuery.Substring(1, pathAndQuery.Length - 5))
-        If album Is Nothing Then Return Nothing
+        If album Is Nothing OrElse Not album.HasCover Then Return Nothing
         Dim hue As Integer = Math.Abs(album.Asin.GetHashCode())
         Using bmp As New Bitmap(300, 300), g As Graphics = Graphics.FromImage(bmp),
               big As New Font(FontFamily.GenericSansSerif, 22, FontStyle.Bold), small As New Font(FontFamily.GenericSansSerif, 16),

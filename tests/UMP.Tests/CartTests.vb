@@ -82,6 +82,10 @@ Public Class CartTests
                Assert.Null(amzn.EmptyCart().Cart(0).CartItems)
                Assert.True(gCartIsEmpty)
                Assert.Null(amzn.GetCart().Cart(0).CartItems)
+
+               ' An offer the service refuses adds nothing, so the cart stays empty.
+               amzn.AddToCart(Offer("OL1-B00NONE000-STANDIN"))
+               Assert.True(gCartIsEmpty)
            End Sub)
     End Sub
 

@@ -219,6 +219,27 @@ Public Class PlaybackTests
     End Sub
 
     <Fact>
+    Public Sub ElapsedTimeShowsWholeMinutesWhereTheDecimalSeparatorIsAComma()
+        Ui(Sub()
+               Dim own = Threading.Thread.CurrentThread.CurrentCulture
+               Threading.Thread.CurrentThread.CurrentCulture = New Globalization.CultureInfo("de-DE")
+               Try
+                   ' Sixteen copies of a 2 s song make one of 32 s.
+                   Dim data() As Byte = Enumerable.Repeat(Song("a440.mp3"), 16).SelectMany(Function(b) b).ToArray()
+                   Queue("a440.mp3")
+                   gNowPlaying(0).StreamData = New MemoryStream(data.Length)
+                   gNowPlaying(0).StreamData.Write(data, 0, data.Length)
+                   PlayFromStart()
+                   mainOutputStream.CurrentTime = TimeSpan.FromSeconds(31)
+                   Dim shown = Function() PlayCtl(DefaultForm("frmMain"), "lblDisplayTime").Text
+                   Assert.True(PumpUntil(Function() shown() = "00:31", 3), shown())
+               Finally
+                   Threading.Thread.CurrentThread.CurrentCulture = own
+               End Try
+           End Sub)
+    End Sub
+
+    <Fact>
     Public Sub StopKeepsTheQueueWhereItIsAndPlayStartsTheSongAgain()
         Ui(Sub()
                Dim main As Object = DefaultForm("frmMain")

@@ -48,6 +48,10 @@ Public Class ProductServiceTests
                    ' Cached, the default picture too, so the player does not look it up again.
                    Assert.Equal(Application.StartupPath & "\images\" & name, find(album.Item1, album.Item2, True))
                Next
+
+               ' A cover whose picture the image host no longer has: nothing is cached, nothing thrown.
+               Assert.Equal("", find("The Sine Waves", "Lost Sleeve", False))
+               Assert.Equal("", find("The Sine Waves", "Lost Sleeve", True))
            End Sub)
     End Sub
 
