@@ -441,7 +441,8 @@ Public Class frmMain
     ''' <summary>
     ''' Returns the path of the cached cover for the entry's artist and album, or "" when there is
     ''' none. With oCheckOnly, only the disk cache is checked. Otherwise each regional web service
-    ''' is searched in turn, and a found or default image is written to the cache.
+    ''' is searched in turn, and a found or default image is written to the cache; a found image
+    ''' whose download fails is not, and "" is returned.
     ''' </summary>
     Private Function FindImage(ByVal oEntry As UMPPlayList, ByVal oCheckOnly As Boolean) As String
         Dim GetImageTries(6) As String
