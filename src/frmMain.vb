@@ -595,17 +595,7 @@ Public Class frmMain
                     ' other ending nothing is saved and "" is returned, so the art is searched for
                     ' again on a later call.
                     Select Case Strings.Right(strAlbumImage, 3).ToUpper
-                        Case "BMP"
-                            FindImage = Application.StartupPath & "\images\" & _
-                                ValidateFilename(oEntry.Artist) & " - " & _
-                                ValidateFilename(oEntry.Album) & ".jpg"
-                            MainImage.Save(FindImage.Replace("\"c, Path.DirectorySeparatorChar), System.Drawing.Imaging.ImageFormat.Jpeg)
-                        Case "JPG"
-                            FindImage = Application.StartupPath & "\images\" & _
-                                ValidateFilename(oEntry.Artist) & " - " & _
-                                ValidateFilename(oEntry.Album) & ".jpg"
-                            MainImage.Save(FindImage.Replace("\"c, Path.DirectorySeparatorChar), System.Drawing.Imaging.ImageFormat.Jpeg)
-                        Case "GIF"
+                        Case "BMP", "JPG", "GIF"
                             FindImage = Application.StartupPath & "\images\" & _
                                 ValidateFilename(oEntry.Artist) & " - " & _
                                 ValidateFilename(oEntry.Album) & ".jpg"
