@@ -1,5 +1,5 @@
 ''' <summary>
-''' J10: favourites and filters added from the library window's menus, the browser's lists with either
+''' Favourites and filters added from the library window's menus, the browser's lists with either
 ''' check box on, and the Edit Filters / Edit Favorites dialog. The rows and entries these tests add
 ''' start with "Zed " and go again afterwards.
 ''' </summary>

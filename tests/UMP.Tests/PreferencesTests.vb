@@ -1,5 +1,5 @@
 ''' <summary>
-''' J14: the places of the main and library windows, the library window's maximised state, the volume,
+''' The places of the main and library windows, the library window's maximised state, the volume,
 ''' the locale and the favourites and filters check boxes are saved to the registry when the main
 ''' window closes and come back on the next start. Each test leaves the preferences as a first start has them.
 ''' </summary>
