@@ -11,8 +11,8 @@ Partial Public Class Downloads
     ''' first article. Groups that fail GROUP are left out.
     ''' </summary>
     Public Sub UpdateNewsgroupData()
-        Dim NewGroup As String = ""
-        Dim forceGroup As Boolean = True
+        Dim NewWhere As String = ""
+        Dim showProgress As Boolean = True
         If gLoadedNewsgroups.Count > 0 Then Exit Sub
         gLoadedNewsgroups.Add("alt.binaries.audiobooks")
         gLoadedNewsgroups.Add("alt.binaries.country.mp3")
@@ -109,8 +109,8 @@ Partial Public Class Downloads
         End If
         ' When the progress bar is already showing, another operation is using it and it is
         ' left alone.
-        If frmMain.pgsProgress.Visible Then forceGroup = False
-        If forceGroup Then
+        If frmMain.pgsProgress.Visible Then showProgress = False
+        If showProgress Then
             frmMain.pgsProgress.Min = 1
             ' Min 1, start 1 and Max count + 1, so one step per group ends exactly at Max.
             frmMain.pgsProgress.Max = gLoadedNewsgroups.Count + 1
@@ -121,37 +121,36 @@ Partial Public Class Downloads
         End If
         For Each g As String In gLoadedNewsgroups
             If SetGroup(g) Then
-                Dim c As Integer = firstID
                 Try
-                    If NewGroup = "" And gWhere = "" Then
-                        NewGroup = "WHERE ([Saved] = True) OR ("
+                    If NewWhere = "" And gWhere = "" Then
+                        NewWhere = "WHERE ([Saved] = True) OR ("
                     Else
                         If gWhere = "WHERE " Then
-                            NewGroup = "WHERE ([Saved] = True) OR ("
+                            NewWhere = "WHERE ([Saved] = True) OR ("
                         Else
-                            NewGroup &= " OR "
+                            NewWhere &= " OR "
                         End If
                     End If
                     ' Example: group g with first article 5000 adds ([Headers].[NewsGroup]='g'
                     ' AND [Headers].[ArticleNumber] >= 5000).
-                    NewGroup &= "([Headers].[NewsGroup]='" & g & "' AND [Headers].[ArticleNumber] >= " & c.ToString.TrimEnd(vbNullChar) & ")"
+                    NewWhere &= "([Headers].[NewsGroup]='" & g & "' AND [Headers].[ArticleNumber] >= " & firstID.ToString.TrimEnd(vbNullChar) & ")"
                 Catch ex As Exception
 
                 End Try
             End If
 
-            If forceGroup Then frmMain.pgsProgress.Value += 1
+            If showProgress Then frmMain.pgsProgress.Value += 1
         Next
 
-        If forceGroup Then frmMain.pgsProgress.Visible = False
+        If showProgress Then frmMain.pgsProgress.Visible = False
 
-        If NewGroup <> "" Then
+        If NewWhere <> "" Then
             ' An existing clause ends with ") ". Those two characters are cut so the new " OR
             ' ..." terms go inside the same bracket, which is then closed again.
             If gWhere.Length > 10 Then
-                gWhere = Left(gWhere, gWhere.Length - 2) & NewGroup & ") "
+                gWhere = Left(gWhere, gWhere.Length - 2) & NewWhere & ") "
             Else
-                gWhere = NewGroup & ") "
+                gWhere = NewWhere & ") "
             End If
 
         Else

@@ -45,14 +45,14 @@ Partial Public Class Downloads
         ' The part count is reported negated, set apart from the positive per-part progress
         ' values that follow.
         worker.ReportProgress(MessageRequested.Count * -1)
-        For Each MessageIDs In MessageRequested
+        For Each MessageID In MessageRequested
             Dim Tries As Integer = 0
             ' Each article gets up to six attempts: the sixth failure has Tries = 6, which
             ' passes the > 5 test.
             Do
                 Tries += 1
                 strArticleBody = ""
-                If FetchArticle(CInt(MessageIDs.ToString), strArticleBody) = False Then
+                If FetchArticle(CInt(MessageID), strArticleBody) = False Then
                     If Tries > 5 Then
                         oPlay.NotAvailable = True
                         GoTo CloseConnection
@@ -66,7 +66,7 @@ Partial Public Class Downloads
             ' Parts are kept in request order, since both decoders read them as one continuous
             ' stream.
             BufferColl.Add(strArticleBody)
-            MessageIDs = Nothing
+            MessageID = Nothing
             i += 1
             worker.ReportProgress(i)
         Next
@@ -95,7 +95,7 @@ CloseConnection:
     ''' moves the write position within that size.
     ''' </summary>
     Private Shared Sub yDecode(ByVal oBuffer As Collection, ByVal oPlay As UMPPlayList)
-        Dim MessageIDs() As String
+        Dim Lines() As String
         Dim Parts() As String
         Dim i As Integer
         Dim s As String = ""
@@ -128,9 +128,9 @@ CloseConnection:
         ' next statement, leaving the earlier value in place.
         On Error Resume Next
         For c As Integer = 1 To oBuffer.Count
-            MessageIDs = Split(oBuffer.Item(c), vbNewLine)
+            Lines = Split(oBuffer.Item(c), vbNewLine)
 
-            For Each m In MessageIDs
+            For Each m In Lines
                 s = m
                 If Left(s, 2) = "=y" Then
                     s = Right(s, Len(s) - 2)
@@ -225,11 +225,11 @@ CloseConnection:
                                 ' Escaped characters are first reduced by 64 (adding 192 mod
                                 ' 256), then every character by 42 (adding 214). Example: "k"
                                 ' (107) gives 65 ("A"); "=}" gives 125 - 64 - 42 = 19.
-                                fileData(lCurrentPos) = (fileData(lCurrentPos) + CInt(192)) Mod 256
+                                fileData(lCurrentPos) = (fileData(lCurrentPos) + 192) Mod 256
                                 key = False
                             End If
 
-                            fileData(lCurrentPos) = (fileData(lCurrentPos) + CInt(214)) Mod 256
+                            fileData(lCurrentPos) = (fileData(lCurrentPos) + 214) Mod 256
                             lCurrentPos += 1
                         End If
                         s = Right(s, Len(s) - 1)
@@ -260,8 +260,7 @@ CloseConnection:
         For i = 1 To oBuffer.Count
             vSb.Append(oBuffer(i).ToString & vbCrLf)
         Next
-        Dim bArticleBody() As Byte = System.Text.Encoding.Default.GetBytes(vSb.ToString.ToCharArray)
-        Dim msStream As New IO.MemoryStream(bArticleBody)
+        Dim msStream As New IO.MemoryStream(System.Text.Encoding.Default.GetBytes(vSb.ToString.ToCharArray))
         Dim srTemp As New IO.StreamReader(msStream, System.Text.Encoding.Default, True, buffSize)
 
         Dim bits() As Byte
@@ -304,18 +303,18 @@ CloseConnection:
             s = srTemp.ReadLine
         Loop
 
-        Dim enc As System.Text.Encoding = Encoding.Default
         oPlay.StreamData = New System.IO.MemoryStream(vNb.Length)
         ' vNb.Length is used as the byte count, which holds when the default code page maps
         ' one character to one byte.
-        Dim bits2() As Byte = enc.GetBytes(vNb.ToString.ToCharArray)
-        oPlay.StreamData.Write(bits2, 0, vNb.Length)
+        Dim decodedBytes() As Byte = Encoding.Default.GetBytes(vNb.ToString.ToCharArray)
+        oPlay.StreamData.Write(decodedBytes, 0, vNb.Length)
         oPlay.StreamData.Position = 0
         If gPrefs.Reverse Then
-            ' The forward stream has already copied bits2, so StreamData keeps forward order.
-            Array.Reverse(bits2)
+            ' The forward stream has already copied decodedBytes, so StreamData keeps forward
+            ' order.
+            Array.Reverse(decodedBytes)
             oPlay.Reverse = New System.IO.MemoryStream(vNb.Length)
-            oPlay.Reverse.Write(bits2, 0, vNb.Length)
+            oPlay.Reverse.Write(decodedBytes, 0, vNb.Length)
             oPlay.Reverse.Position = 0
         End If
         msStream.Close()
@@ -366,9 +365,9 @@ CloseConnection:
             ' Second byte:  4 bits from second, 4 from third
             ' Third byte:  2 bits from third, 6 from fourth
 
-            threeBytes(0) = CByte(((fourChars(0) - 32) * CInt(4)) + ((fourChars(1) - 32) \ CInt(16)))
-            threeBytes(1) = CByte(((fourChars(1) Mod 16) * CInt(16)) + ((fourChars(2) - 32) \ CInt(4)))
-            threeBytes(2) = CByte(((fourChars(2) Mod 4) * CInt(64)) + (fourChars(3) - 32))
+            threeBytes(0) = CByte(((fourChars(0) - 32) * 4) + ((fourChars(1) - 32) \ 16))
+            threeBytes(1) = CByte(((fourChars(1) Mod 16) * 16) + ((fourChars(2) - 32) \ 4))
+            threeBytes(2) = CByte(((fourChars(2) Mod 4) * 64) + (fourChars(3) - 32))
 
             ' The end of the data is indicated by a count at the
 
@@ -378,7 +377,7 @@ CloseConnection:
             ' Deal with last line which may include extra stuff at end
 
             If m.Length + 3 > numBytes Then
-                For j As Integer = 0 To CInt(numBytes - m.Length - 1)
+                For j As Integer = 0 To numBytes - m.Length - 1
                     m.Append(Chr(CInt(threeBytes(j))))
                 Next
             Else
@@ -403,16 +402,16 @@ errHandler:
     Public Sub DownloadToStream(ByRef oPL As UMPPlayList, ByVal oOffset As Integer, ByRef worker As System.ComponentModel.BackgroundWorker)
         Dim MessageIDs As String = ""
         Dim ngroups As String = ""
-        Dim strZip As String = ""
+        Dim strExtension As String = ""
 
         If gPrefs.Reverse Then
-            strZip = ".ump"
+            strExtension = ".ump"
         Else
-            strZip = ".mp3"
+            strExtension = ".mp3"
         End If
 
         If ValidateRegistered() Then
-            Dim strFile As String = gPrefs.Library & "\" & ValidateFilename(oPL.Artist) & "\" & ValidateFilename(oPL.Album) & "\" & ValidateFilename(oPL.SongTitle) & strZip
+            Dim strFile As String = gPrefs.Library & "\" & ValidateFilename(oPL.Artist) & "\" & ValidateFilename(oPL.Album) & "\" & ValidateFilename(oPL.SongTitle) & strExtension
 
             If IO.File.Exists(strFile) Then
                 Dim fileStr As New System.IO.FileStream(strFile, IO.FileMode.Open, IO.FileAccess.Read)
@@ -462,13 +461,13 @@ errHandler:
         Else
             If Not oPL.StreamData Is Nothing Then
                 If ValidateRegistered() Then
-                    Dim newFileZip As String = gPrefs.Library & "\" & ValidateFilename(oPL.Artist) & "\" & ValidateFilename(oPL.Album) & "\" & ValidateFilename(oPL.SongTitle) & strZip
+                    Dim strNewFile As String = gPrefs.Library & "\" & ValidateFilename(oPL.Artist) & "\" & ValidateFilename(oPL.Album) & "\" & ValidateFilename(oPL.SongTitle) & strExtension
                     ' An existing library file is never overwritten.
-                    If Not IO.File.Exists(newFileZip) Then
+                    If Not IO.File.Exists(strNewFile) Then
                         If IO.Directory.Exists(gPrefs.Library & "\" & ValidateFilename(oPL.Artist) & "\" & ValidateFilename(oPL.Album)) = False Then
                             IO.Directory.CreateDirectory(gPrefs.Library & "\" & ValidateFilename(oPL.Artist) & "\" & ValidateFilename(oPL.Album))
                         End If
-                        Dim fileStr As New System.IO.FileStream(newFileZip, IO.FileMode.OpenOrCreate, IO.FileAccess.Write)
+                        Dim fileStr As New System.IO.FileStream(strNewFile, IO.FileMode.OpenOrCreate, IO.FileAccess.Write)
                         If gPrefs.Reverse Then
                             ' With reverse play on, the reversed stream is written, matching
                             ' the reversal done on load.
@@ -480,10 +479,10 @@ errHandler:
                         fileStr.Close()
                         oPL.Reverse = Nothing
 
-                        Dim gid() As String = Split(MessageIDs, ",")
+                        Dim ArticleIDs() As String = Split(MessageIDs, ",")
                         ' The song's first article number, with its groups, is what gets
                         ' marked as saved.
-                        MarkAsSaved(gid(0), ngroups)
+                        MarkAsSaved(ArticleIDs(0), ngroups)
                     End If
                 End If
                 oPL.IsLoaded = True
@@ -560,7 +559,7 @@ errHandler:
     ''' <remarks></remarks>
     Private Function SendUsername(ByVal oUsername As String) As Boolean
         Try
-            byteSendInfo = StringToByteArr("AUTHINFO USER " & oUsername.ToString & vbCrLf)
+            byteSendInfo = StringToByteArr("AUTHINFO USER " & oUsername & vbCrLf)
             strRemote.Write(byteSendInfo, 0, byteSendInfo.Length)
             Response = ""
 
@@ -586,7 +585,7 @@ errHandler:
     ''' <remarks></remarks>
     Private Function SendPassword(ByVal oPassword As String) As Boolean
         Try
-            byteSendInfo = StringToByteArr("AUTHINFO PASS " & oPassword.ToString & vbCrLf)
+            byteSendInfo = StringToByteArr("AUTHINFO PASS " & oPassword & vbCrLf)
             strRemote.Write(byteSendInfo, 0, byteSendInfo.Length)
             Response = ""
 
@@ -641,7 +640,7 @@ errHandler:
         lastID = -1
         currentNewsgroup = ""
         Try
-            byteSendInfo = StringToByteArr("GROUP " & oGroup.ToString & vbCrLf)
+            byteSendInfo = StringToByteArr("GROUP " & oGroup & vbCrLf)
             strRemote.Write(byteSendInfo, 0, byteSendInfo.Length)
             Response = ""
 

@@ -46,8 +46,8 @@ Public Class UpdateData
         Dim iStart As Integer
         Dim iStep As Integer = 5000
         Dim HeadersCollection() As String
-        Dim filenameCollection() As String
-        Dim strSubject As String
+        Dim HeaderFields() As String
+        Dim strHeaderLine As String
         Dim strUID As String
         Dim bValidGroup As Boolean = False
 
@@ -91,24 +91,24 @@ Public Class UpdateData
                         HeadersCollection = GetHeaders(i, i + iStep - 1)
                     End If
 
-                    For Each strSubject In HeadersCollection
+                    For Each strHeaderLine In HeadersCollection
 
-                        If strSubject.Length > 3 Then
-                            If strSubject.Substring(0, 3) = "224" Then
+                        If strHeaderLine.Length > 3 Then
+                            If strHeaderLine.Substring(0, 3) = "224" Then
                                 Continue For
                             End If
                         End If
 
-                        filenameCollection = strSubject.Split(ControlChars.Tab)
+                        HeaderFields = strHeaderLine.Split(ControlChars.Tab)
 
-                        If filenameCollection(0) <> "" Then
+                        If HeaderFields(0) <> "" Then
 
-                            lLastArticleRetrieved = CType(filenameCollection(0), Integer)
+                            lLastArticleRetrieved = CType(HeaderFields(0), Integer)
 
-                            If filenameCollection(1).Length = 49 And filenameCollection(2).Length = 49 Then
+                            If HeaderFields(1).Length = 49 And HeaderFields(2).Length = 49 Then
                                 strUID = ""
-                                If ValidateUser(filenameCollection(2), filenameCollection(1), strUID) Then
-                                    Call AddToQ(strUID, CType(filenameCollection(0), Integer))
+                                If ValidateUser(HeaderFields(2), HeaderFields(1), strUID) Then
+                                    Call AddToQ(strUID, CType(HeaderFields(0), Integer))
                                 End If
                             End If
                         End If
@@ -182,7 +182,7 @@ Public Class UpdateData
             .Parameters.Clear()
             .CommandText = SQLWrite
             .Parameters.AddWithValue("@LastHeader", oLastHeader)
-            .Parameters.AddWithValue("@NewsGroup", oNewsgroup.ToString)
+            .Parameters.AddWithValue("@NewsGroup", oNewsgroup)
             .CommandType = CommandType.Text
             .Connection = cnParts
         End With
@@ -220,8 +220,8 @@ Public Class UpdateData
             Else
                 .Parameters.AddWithValue("@LastLine", oLastLine)
             End If
-            .Parameters.AddWithValue("@NewsGroup", oNewsgroup.ToString)
-            .Parameters.AddWithValue("@Filename", oFilename.ToString)
+            .Parameters.AddWithValue("@NewsGroup", oNewsgroup)
+            .Parameters.AddWithValue("@Filename", oFilename)
             .CommandType = CommandType.Text
             .Connection = cnParts
         End With
@@ -294,8 +294,8 @@ Public Class UpdateData
         Dim RW_LogData As DataRow
         Dim SQLWrite_TotalCount As String
         Dim SQLWrite_LogData As String
-        Dim UpdCounter As Collection
-        Dim StrUID As String
+        Dim ArticleColl As Collection
+        Dim StrArticleBody As String
 
         SQLWrite_TotalCount = "SELECT Count(*) As TotalEntries FROM [UpdateLog] GROUP BY [Processed] HAVING [Processed] = @Processed"
         SQLWrite_LogData = "SELECT [NewsGroup], [ArticleNumber], [Filename], [LastLine] FROM [UpdateLog] WHERE [Processed] = @Processed"
@@ -361,24 +361,24 @@ Public Class UpdateData
                         If Not SendPassword(gConfig.Password) Then Exit For
                     End If
 
-                    UpdCounter = New Collection
+                    ArticleColl = New Collection
                     lCounter = lCounter + 1
 
                     SetGroup(RW_LogData("Newsgroup").ToString.TrimEnd(Chr(0)))
 
                     Try
 
-                        StrUID = ""
+                        StrArticleBody = ""
 
-                        If FetchArticle(CType(RW_LogData("ArticleNumber").ToString.TrimEnd(Chr(0)), Integer), StrUID) = False Then
+                        If FetchArticle(CType(RW_LogData("ArticleNumber").ToString.TrimEnd(Chr(0)), Integer), StrArticleBody) = False Then
                             Disconnect()
                             Continue For
                         End If
 
-                        UpdCounter.Add(StrUID)
+                        ArticleColl.Add(StrArticleBody)
                         Disconnect()
 
-                        If DecodeAndUnzip(UpdCounter, CType(RW_LogData("LastLine").ToString.TrimEnd(Chr(0)), Integer), RW_LogData("Filename").ToString.TrimEnd(Chr(0)), RW_LogData("Newsgroup").ToString.TrimEnd(Chr(0))) Then
+                        If DecodeAndUnzip(ArticleColl, CType(RW_LogData("LastLine").ToString.TrimEnd(Chr(0)), Integer), RW_LogData("Filename").ToString.TrimEnd(Chr(0)), RW_LogData("Newsgroup").ToString.TrimEnd(Chr(0))) Then
                             UpdateLog(RW_LogData("Newsgroup").ToString.TrimEnd(Chr(0)), RW_LogData("Filename").ToString.TrimEnd(Chr(0)), -2)
                         End If
 
@@ -458,19 +458,19 @@ Public Class UpdateData
 
     Private Shared Function yDecode(ByVal oBuffer As Collection, ByRef oStream As MemoryStream) As Boolean
 
-        Dim StreamPosition As Boolean
+        Dim EscapeNext As Boolean
         Dim i As Integer
         Dim ByteArray() As Byte
-        Dim StrToArr() As String
+        Dim Lines() As String
         Dim SplitLine() As String
         Dim FullLine As String
         Dim FirstWord As String
         Dim ILine As Integer
         Dim Part As Long
-        Dim StreamStart As Long
+        Dim FileSize As Long
         Dim StreamEnd As Long
         Dim StreamCount As Long
-        Dim StreamLast As Long
+        Dim WritePos As Long
         Dim filename As String
         Dim LineNumbers As Integer
         Dim EncodedLength As Long
@@ -480,9 +480,9 @@ Public Class UpdateData
         FirstWord = ""
         ILine = 0
         StreamCount = 0
-        StreamStart = 0
+        FileSize = 0
         StreamEnd = 0
-        StreamLast = 0
+        WritePos = 0
         LineNumbers = 0
         filename = ""
         EncodedLength = 0
@@ -495,9 +495,9 @@ Public Class UpdateData
 
             For i = 1 To oBuffer.Count
 
-                StrToArr = Split(oBuffer.Item(i), vbCrLf)
+                Lines = Split(oBuffer.Item(i), vbCrLf)
 
-                For Each n In StrToArr
+                For Each n In Lines
 
                     LineNumbers = LineNumbers + 1
                     FullLine = CType(n, String)
@@ -519,12 +519,12 @@ Public Class UpdateData
                                             Case "line"
                                                 ILine = CType(Split(CType(w, String), "=")(1), Integer)
                                             Case "size"
-                                                If StreamStart = 0 Then
-                                                    StreamStart = CType(CType(Split(CType(w, String), "=")(1), String), Long)
-                                                    If StreamStart > EncodedLength Then
+                                                If FileSize = 0 Then
+                                                    FileSize = CType(Split(CType(w, String), "=")(1), Long)
+                                                    If FileSize > EncodedLength Then
                                                         Return False
                                                     End If
-                                                    StreamEnd = StreamStart - 1
+                                                    StreamEnd = FileSize - 1
                                                     ReDim ByteArray(StreamEnd)
                                                 End If
                                             Case "name"
@@ -544,8 +544,8 @@ Public Class UpdateData
                             Case "end"
 
                                 If i = oBuffer.Count Then
-                                    oStream = New MemoryStream(StreamStart)
-                                    oStream.Write(ByteArray, 0, StreamStart)
+                                    oStream = New MemoryStream(FileSize)
+                                    oStream.Write(ByteArray, 0, FileSize)
                                     oStream.Position = 0
                                     ReDim ByteArray(0)
                                 End If
@@ -558,7 +558,7 @@ Public Class UpdateData
                                     If InStr(CType(z, String), "=") > 0 Then
                                         Select Case Split(CType(z, String), "=")(0)
                                             Case "begin"
-                                                StreamLast = CType(Split(CType(z, String), "=")(1), Long) - 1
+                                                WritePos = CType(Split(CType(z, String), "=")(1), Long) - 1
                                             Case "end"
                                                 StreamEnd = CType(Split(CType(z, String), "=")(1), Long) - 1
                                         End Select
@@ -569,21 +569,21 @@ Public Class UpdateData
 
                     Else
 
-                        If ILine > 0 And StreamStart > 0 And Len(filename) > 0 Then
+                        If ILine > 0 And FileSize > 0 And Len(filename) > 0 Then
                             Do While Len(FullLine) <> 0
-                                If StreamLast < 0 OrElse StreamLast > UBound(ByteArray) Then
+                                If WritePos < 0 OrElse WritePos > UBound(ByteArray) Then
                                     Return False
                                 End If
-                                ByteArray(StreamLast) = CType(Asc(Left(FullLine, 1)), Byte)
-                                If ByteArray(StreamLast) = 61 Then
-                                    StreamPosition = True
+                                ByteArray(WritePos) = CType(Asc(Left(FullLine, 1)), Byte)
+                                If ByteArray(WritePos) = 61 Then
+                                    EscapeNext = True
                                 Else
-                                    If StreamPosition Then
-                                        ByteArray(StreamLast) = (ByteArray(StreamLast) + 192) Mod 256
-                                        StreamPosition = False
+                                    If EscapeNext Then
+                                        ByteArray(WritePos) = (ByteArray(WritePos) + 192) Mod 256
+                                        EscapeNext = False
                                     End If
-                                    ByteArray(StreamLast) = (ByteArray(StreamLast) + 214) Mod 256
-                                    StreamLast = StreamLast + 1
+                                    ByteArray(WritePos) = (ByteArray(WritePos) + 214) Mod 256
+                                    WritePos = WritePos + 1
                                 End If
                                 FullLine = Right(FullLine, Len(FullLine) - 1)
                             Loop
@@ -610,12 +610,12 @@ Public Class UpdateData
         Dim Part As String
         Dim Command As New OleDbCommand
         Dim Command_Parts As New OleDbCommand
-        Dim SR() As String
+        Dim TextLines() As String
         Dim line As Object
         Dim SQLWrite As String
         Dim SQLWrite_Stream As String
 
-        SR = Split(oText, vbCrLf)
+        TextLines = Split(oText, vbCrLf)
         Dim IndexLine As Integer = 0
         Dim lNow As Integer = CInt(Format(Now, "yyyyMMdd"))
         Dim PartNumber As Integer
@@ -636,9 +636,9 @@ Public Class UpdateData
             cnParts.Open()
         End If
 
-        For Each line In SR
+        For Each line In TextLines
 
-            lIcon.Text = "Update " & lCounter.ToString & " of " & lIcon.Tag.ToString & vbCrLf & "Current Update: " & Format((IndexLine / SR.Count) * 100, "##0") & "% Complete"
+            lIcon.Text = "Update " & lCounter.ToString & " of " & lIcon.Tag.ToString & vbCrLf & "Current Update: " & Format((IndexLine / TextLines.Count) * 100, "##0") & "% Complete"
 
             If line = "" Then
                 'IFO File is Empty.  Too small to report accurately.
@@ -948,7 +948,7 @@ Public Class UpdateData
     Private Function SendUsername(ByVal oUsername As String) As Boolean
 
         Try
-            byteSendInfo = StringToByteArr("AUTHINFO USER " & oUsername.ToString & vbCrLf)
+            byteSendInfo = StringToByteArr("AUTHINFO USER " & oUsername & vbCrLf)
             strRemote.Write(byteSendInfo, 0, byteSendInfo.Length)
             Response = ""
 
@@ -970,7 +970,7 @@ Public Class UpdateData
     Private Function SendPassword(ByVal oPassword As String) As Boolean
 
         Try
-            byteSendInfo = StringToByteArr("AUTHINFO PASS " & oPassword.ToString & vbCrLf)
+            byteSendInfo = StringToByteArr("AUTHINFO PASS " & oPassword & vbCrLf)
             strRemote.Write(byteSendInfo, 0, byteSendInfo.Length)
             Response = ""
 
@@ -1021,7 +1021,7 @@ Public Class UpdateData
 
         Try
 
-            byteSendInfo = StringToByteArr("GROUP " & oGroup.ToString & vbCrLf)
+            byteSendInfo = StringToByteArr("GROUP " & oGroup & vbCrLf)
             strRemote.Write(byteSendInfo, 0, byteSendInfo.Length)
             Response = ""
 
@@ -1050,7 +1050,7 @@ Public Class UpdateData
     Private Function FetchArticle(ByVal oArticle As Integer, ByRef oArticleBody As String) As Boolean
 
         Dim j As Integer = 0
-        Dim LastBreak As New ArrayList
+        Dim DotPositions As New ArrayList
         Dim HalfChunk As String = ""
         Dim LastChunk As String = ""
 
@@ -1064,7 +1064,7 @@ Public Class UpdateData
 
             While InlineAssignHelper(bytesSize, strRemote.Read(downBuffer, 0, downBuffer.Length)) > 0
 
-                LastBreak.Clear()
+                DotPositions.Clear()
                 NewChunk = System.Text.Encoding.ASCII.GetString(downBuffer, 0, bytesSize)
 
                 If LastChunk = "" And Left(NewChunk, 3) <> "222" Then
@@ -1081,7 +1081,7 @@ Public Class UpdateData
                         Dim temp As Integer = 1
                         Do
                             j = InStr(temp, NewChunk, vbCrLf & "..")
-                            LastBreak.Add(j + 2)
+                            DotPositions.Add(j + 2)
                             temp = j + 3
                             j = InStr(temp, NewChunk, vbCrLf & "..")
                         Loop Until j < 1
@@ -1089,7 +1089,7 @@ Public Class UpdateData
 
                     j = 0
                     While j < bytesSize - 5
-                        If LastBreak.Contains(j) = False Then
+                        If DotPositions.Contains(j) = False Then
                             ms.WriteByte(downBuffer(j))
                         End If
                         j += 1
@@ -1102,19 +1102,19 @@ Public Class UpdateData
                         Case "."
                             If NewChunk.Length >= 1 Then
                                 If NewChunk.Substring(0, 1) = "." Then
-                                    LastBreak.Add(0)
+                                    DotPositions.Add(0)
                                 End If
                             End If
                         Case ".."
                             If NewChunk.Length >= 2 Then
                                 If NewChunk.Substring(0, 2) = ".." Then
-                                    LastBreak.Add(1)
+                                    DotPositions.Add(1)
                                 End If
                             End If
                         Case vbLf & ".."
                             If NewChunk.Length >= 3 Then
                                 If NewChunk.Substring(0, 3) = vbLf & ".." Then
-                                    LastBreak.Add(2)
+                                    DotPositions.Add(2)
                                 End If
                             End If
                     End Select
@@ -1124,7 +1124,7 @@ Public Class UpdateData
                     Dim temp As Integer = 1
                     Do
                         j = InStr(temp, NewChunk, vbCrLf & "..")
-                        LastBreak.Add(j + 2)
+                        DotPositions.Add(j + 2)
                         temp = j + 3
                         j = InStr(temp, NewChunk, vbCrLf & "..")
                     Loop Until j < 1
@@ -1134,7 +1134,7 @@ Public Class UpdateData
                     j = 0
                     While j < bytesSize
                         If j >= InStr(NewChunk, vbLf) Then
-                            If LastBreak.Contains(j) = False Then
+                            If DotPositions.Contains(j) = False Then
                                 ms.WriteByte(downBuffer(j))
                             End If
                         End If
@@ -1143,7 +1143,7 @@ Public Class UpdateData
                 Else
                     j = 0
                     While j < bytesSize
-                        If LastBreak.Contains(j) = False Then
+                        If DotPositions.Contains(j) = False Then
                             ms.WriteByte(downBuffer(j))
                         End If
                         j += 1
