@@ -77,7 +77,7 @@ Partial Public Class Playlist
         "WHERE [Favorites].[FilterType] = 'GENRE')) "
         ' lFilterDate goes into the SQL text as-is, so it must already be in a form the database
         ' reads as a date value.
-        Dim oFilterDate As String = " [DateAdded] >= " & lFilterDate.ToString
+        Dim oFilterDate As String = " [DateAdded] >= " & lFilterDate
         Dim oSearchList As String = ""
         Me.Cursor = Cursors.WaitCursor
         ' CHECK IF FILTERING IS ON , IF FAVORITES ON - THEN FILTERS OFF
@@ -160,7 +160,7 @@ Partial Public Class Playlist
         "WHERE [Favorites].[FilterType] = 'ALBUM') OR [Headers].[Genre] IN (SELECT [Favorites].[Description] FROM [Favorites] " & _
         "WHERE [Favorites].[FilterType] = 'GENRE'))"
 
-        oFilterDate = " [DateAdded] >= " & lFilterDate.ToString
+        oFilterDate = " [DateAdded] >= " & lFilterDate
 
         Dim oSearchList As String = ""
         gUpdateApplied = False
@@ -231,7 +231,7 @@ Partial Public Class Playlist
         "WHERE [Favorites].[FilterType] = 'ALBUM') OR [Headers].[Genre] IN (SELECT [Favorites].[Description] FROM [Favorites] " & _
         "WHERE [Favorites].[FilterType] = 'GENRE')) "
 
-        oFilterDate = " AND [DateAdded] >= " & lFilterDate.ToString
+        oFilterDate = " AND [DateAdded] >= " & lFilterDate
 
         If chkFiltersActive.Checked = False Or chkFavorites.Checked = True Then
             oFilters = ""
@@ -290,34 +290,34 @@ Partial Public Class Playlist
                     Select Case treeSelection.SelectedNode.Level
                         Case 0, 1
                             If oPlayAll = 0 Then
-                                .Parameters.AddWithValue("@Artist", treeSelection.SelectedNode.Text.ToString)
+                                .Parameters.AddWithValue("@Artist", treeSelection.SelectedNode.Text)
                             Else
-                                .Parameters.AddWithValue("@Artist", oItemData.ToString)
+                                .Parameters.AddWithValue("@Artist", oItemData)
                             End If
                         Case 2
                             ' At level 2 the selected node is an album, and its parent node is the
                             ' artist.
-                            .Parameters.AddWithValue("@Artist", treeSelection.SelectedNode.Parent.Text.ToString)
-                            .Parameters.AddWithValue("@Album", treeSelection.SelectedNode.Text.ToString)
+                            .Parameters.AddWithValue("@Artist", treeSelection.SelectedNode.Parent.Text)
+                            .Parameters.AddWithValue("@Album", treeSelection.SelectedNode.Text)
                     End Select
 
                 Case "AV"
-                    .Parameters.AddWithValue("@Album", treeSelection.SelectedNode.Text.ToString)
+                    .Parameters.AddWithValue("@Album", treeSelection.SelectedNode.Text)
 
                 Case "B"
                     ' The album or genre comes from the tree only when the tree is the active
                     ' control. Otherwise the caller passes it in oItemData.
                     If lControl = "treeSelection" Then
-                        .Parameters.AddWithValue("@Album", treeSelection.SelectedNode.Text.ToString)
+                        .Parameters.AddWithValue("@Album", treeSelection.SelectedNode.Text)
                     Else
-                        .Parameters.AddWithValue("@Album", oItemData.ToString)
+                        .Parameters.AddWithValue("@Album", oItemData)
                     End If
 
                 Case "G"
                     If lControl = "treeSelection" Then
-                        .Parameters.AddWithValue("@Genre", treeSelection.SelectedNode.Text.ToString)
+                        .Parameters.AddWithValue("@Genre", treeSelection.SelectedNode.Text)
                     Else
-                        .Parameters.AddWithValue("@Genre", oItemData.ToString)
+                        .Parameters.AddWithValue("@Genre", oItemData)
                     End If
 
             End Select
@@ -490,7 +490,7 @@ Partial Public Class Playlist
     Private Sub DataGridView1_DoubleClick(ByVal sender As Object, ByVal e As EventArgs) Handles DataGridView1.DoubleClick
         ' Any error here, such as no node selected or an index past the tree's children, ends the
         ' handler silently.
-        On Error GoTo L0
+        On Error GoTo errHandler
         If DataGridView1.Rows.GetRowCount(DataGridViewElementStates.Selected) > 0 Then
             If treeSelection.SelectedNode.Level = 0 Then
                 Select Case treeSelection.SelectedNode.Tag
@@ -516,7 +516,7 @@ Partial Public Class Playlist
                 End Select
             End If
         End If
-L0:
+errHandler:
     End Sub
 
     ''' <summary>

@@ -31,22 +31,22 @@ Partial Public Class Playlist
 
     Private Sub menuArtistPlayAllNow_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles menuArtistPlayAllNow.Click
         Dim objSong As UMPPlayList
-        Dim idx As Integer
+        Dim playMode As Integer
         Dim row As DataGridViewRow
 
         ' The first artist goes to GetArtistSongs with mode 1 and every later artist with mode 2,
         ' the mode that adding to Now Playing always uses.
-        idx = 1
+        playMode = 1
         ' lControl decides the source: the selected tree node's text, or the Artist column of the
         ' selected grid rows.
         If lControl = "treeSelection" Then
             GetArtistSongs(1, treeSelection.SelectedNode.Text)
         Else
-            For idx2 As Integer = DataGridView1.Rows.GetRowCount(DataGridViewElementStates.Selected) - 1 To 0 Step -1
-                row = DataGridView1.SelectedRows(idx2)
+            For idx As Integer = DataGridView1.Rows.GetRowCount(DataGridViewElementStates.Selected) - 1 To 0 Step -1
+                row = DataGridView1.SelectedRows(idx)
                 objSong = New UMPPlayList
-                GetArtistSongs(idx, row.DataBoundItem("Artist").ToString.TrimEnd(Chr(0)))
-                idx = 2
+                GetArtistSongs(playMode, row.DataBoundItem("Artist").ToString.TrimEnd(Chr(0)))
+                playMode = 2
             Next
         End If
         ' Playing an artist's songs leaves no current playlist name.
@@ -151,13 +151,13 @@ Partial Public Class Playlist
     Private Sub ReloadArtists()
         Dim dtTreeList As New DataTable
         Dim mArtist As String
-        Dim mAlbum As Integer
-        Dim mArtist2 As Integer
+        Dim mArtistIndex As Integer
+        Dim mAlbumIndex As Integer
         Dim row As DataRow
 
         mArtist = ""
-        mAlbum = -1
-        mArtist2 = -1
+        mArtistIndex = -1
+        mAlbumIndex = -1
 
         ' BeginUpdate and EndUpdate stop the tree repainting for every node added during the
         ' rebuild.
@@ -167,26 +167,26 @@ Partial Public Class Playlist
             GetTreeListData(dtTreeList, "Artist")
             For Each row In dtTreeList.Rows
                 ' A new artist node starts whenever Artist differs from the previous row's. Rows
-                ' (X,A1),(X,A2),(Y,B1) give mAlbum 0,0,1 and mArtist2 0,1,0.
+                ' (X,A1),(X,A2),(Y,B1) give mArtistIndex 0,0,1 and mAlbumIndex 0,1,0.
                 If mArtist <> row.Item("Artist") Then
-                    mAlbum += 1
+                    mArtistIndex += 1
                     .Nodes.Item(gArtistNode).Nodes.Add(row.Item("Artist").ToString).Tag = "A"
-                    .Nodes.Item(gArtistNode).Nodes(mAlbum).ImageKey = "Artist"
-                    .Nodes.Item(gArtistNode).Nodes(mAlbum).SelectedImageKey = "Artist"
+                    .Nodes.Item(gArtistNode).Nodes(mArtistIndex).ImageKey = "Artist"
+                    .Nodes.Item(gArtistNode).Nodes(mArtistIndex).SelectedImageKey = "Artist"
                     ' Album indexes restart at -1 per artist so the first album under it becomes
                     ' index 0.
-                    mArtist2 = -1
+                    mAlbumIndex = -1
                 End If
-                mArtist2 += 1
+                mAlbumIndex += 1
                 ' Albums flagged Various are tagged "AV" rather than "A".
                 If row.Item("Various") = True Then
-                    .Nodes.Item(gArtistNode).Nodes(mAlbum).Nodes.Add(row.Item("Album").ToString).Tag = "AV"
+                    .Nodes.Item(gArtistNode).Nodes(mArtistIndex).Nodes.Add(row.Item("Album").ToString).Tag = "AV"
                 Else
-                    .Nodes.Item(gArtistNode).Nodes(mAlbum).Nodes.Add(row.Item("Album").ToString).Tag = "A"
+                    .Nodes.Item(gArtistNode).Nodes(mArtistIndex).Nodes.Add(row.Item("Album").ToString).Tag = "A"
 
                 End If
-                .Nodes.Item(gArtistNode).Nodes(mAlbum).Nodes(mArtist2).ImageKey = "Album"
-                .Nodes.Item(gArtistNode).Nodes(mAlbum).Nodes(mArtist2).SelectedImageKey = "Album"
+                .Nodes.Item(gArtistNode).Nodes(mArtistIndex).Nodes(mAlbumIndex).ImageKey = "Album"
+                .Nodes.Item(gArtistNode).Nodes(mArtistIndex).Nodes(mAlbumIndex).SelectedImageKey = "Album"
                 mArtist = row.Item("Artist")
             Next
             .EndUpdate()

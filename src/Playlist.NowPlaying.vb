@@ -64,7 +64,7 @@ Partial Public Class Playlist
         Dim listRowData As DataRow
         Dim listColumn As DataColumn
         Dim nList As DataTable = New DataTable("Generic")
-        Dim sDelimiter() As String
+        Dim sParts() As String
         Dim sLine As String
         Dim mySR As StreamReader
         Dim lCounter As Integer = -1, lSelectedRow As Integer = -1
@@ -93,15 +93,15 @@ Partial Public Class Playlist
                 sLine = mySR.ReadLine
                 If Not sLine Is Nothing Then
                     If sLine = "UMP!" Then
-                        sDelimiter = Split(sFilename.Replace(Path.DirectorySeparatorChar, "\"c), "\", , CompareMethod.Binary)
+                        sParts = Split(sFilename.Replace(Path.DirectorySeparatorChar, "\"c), "\", , CompareMethod.Binary)
                         listRowData = nList.NewRow()
                         ' The last path segment minus its four-character ".upl" extension, e.g.
                         ' "...\playlist\Rock.upl" gives "Rock".
-                        listRowData("Playlist") = Strings.Left(sDelimiter(sDelimiter.Count - 1), sDelimiter(sDelimiter.Count - 1).Length - 4)
+                        listRowData("Playlist") = Strings.Left(sParts(sParts.Count - 1), sParts(sParts.Count - 1).Length - 4)
                         lCounter += 1
                         ' Remembers which row holds the playlist named in lRenamedPlaylist so it
                         ' can be selected after binding.
-                        If lRenamedPlaylist = Strings.Left(sDelimiter(sDelimiter.Count - 1), sDelimiter(sDelimiter.Count - 1).Length - 4) Then lSelectedRow = lCounter
+                        If lRenamedPlaylist = Strings.Left(sParts(sParts.Count - 1), sParts(sParts.Count - 1).Length - 4) Then lSelectedRow = lCounter
                         nList.Rows.Add(listRowData)
                     End If
                 End If
@@ -403,7 +403,7 @@ Partial Public Class Playlist
     Private Sub menuPlaylistLoadPlaylist_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles menuPlaylistLoadPlaylist.Click
 
         Dim sFile As String, sr As StreamReader, sLine As String
-        Dim sDelimiter() As String, np As UMPPlayList
+        Dim sParts() As String, np As UMPPlayList
 
         ' Only the first selected playlist is loaded, because of the Exit For below.
         For Each row As DataGridViewRow In DataGridView1.SelectedRows
@@ -417,11 +417,11 @@ Partial Public Class Playlist
                 sLine = sr.ReadLine
                 If Not sLine Is Nothing Then
                     If sLine <> "UMP!" Then
-                        ' Each non-header line needs at least two tabs, or sDelimiter(2) is out of
+                        ' Each non-header line needs at least two tabs, or sParts(2) is out of
                         ' range.
-                        sDelimiter = Split(sLine, vbTab, , CompareMethod.Binary)
+                        sParts = Split(sLine, vbTab, , CompareMethod.Binary)
                         np = New UMPPlayList
-                        np.Artist = sDelimiter(0) : np.Album = sDelimiter(1) : np.SongTitle = sDelimiter(2) : np.IsLoaded = False
+                        np.Artist = sParts(0) : np.Album = sParts(1) : np.SongTitle = sParts(2) : np.IsLoaded = False
                         gNowPlaying.Add(np)
                     End If
                 End If

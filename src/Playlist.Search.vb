@@ -52,9 +52,9 @@ Partial Public Class Playlist
         If lControl = "treeSelection" Then
             AddToFavorites("ARTIST", treeSelection.SelectedNode.Text)
         Else
-            Dim mClass As UMPPlayList
+            Dim mSong As UMPPlayList
             For Each mRow As DataGridViewRow In DataGridView1.SelectedRows
-                mClass = New UMPPlayList
+                mSong = New UMPPlayList
                 ' Trailing NUL characters are stripped from the bound value before it is used as a
                 ' name.
                 AddToFavorites("ARTIST", mRow.DataBoundItem("Artist").ToString.TrimEnd(Chr(0)))
@@ -68,9 +68,9 @@ Partial Public Class Playlist
         If lControl = "treeSelection" Then
             AddToFavorites("ALBUM", treeSelection.SelectedNode.Text)
         Else
-            Dim mClass As UMPPlayList
+            Dim mSong As UMPPlayList
             For Each mRow As DataGridViewRow In DataGridView1.SelectedRows
-                mClass = New UMPPlayList
+                mSong = New UMPPlayList
                 AddToFavorites("ALBUM", mRow.DataBoundItem("Album").ToString.TrimEnd(Chr(0)))
             Next
         End If
@@ -82,9 +82,9 @@ Partial Public Class Playlist
         If lControl = "treeSelection" Then
             AddToFavorites("GENRE", treeSelection.SelectedNode.Text)
         Else
-            Dim mClass As UMPPlayList
+            Dim mSong As UMPPlayList
             For Each mRow As DataGridViewRow In DataGridView1.SelectedRows
-                mClass = New UMPPlayList
+                mSong = New UMPPlayList
                 AddToFavorites("GENRE", mRow.DataBoundItem("Genre").ToString.TrimEnd(Chr(0)))
             Next
         End If
@@ -139,21 +139,21 @@ Partial Public Class Playlist
 
     Private Sub menuAlbumPlayAllNow_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles menuAlbumPlayAllNow.Click
 
-        Dim mCount As Integer = 1
+        Dim mPlayMode As Integer = 1
 
         If lControl = "treeSelection" Then
             GetArtistSongs(1, treeSelection.SelectedNode.Text)
         Else
             Dim mRow As DataGridViewRow
-            Dim mClass As UMPPlayList
+            Dim mSong As UMPPlayList
             ' The first selected album uses mode 1, as the tree path does. Every later one uses
             ' mode 2, the mode the AddToNowPlaying handlers use, so only the first album takes the
             ' mode-1 path.
             For mCounter As Integer = DataGridView1.Rows.GetRowCount(DataGridViewElementStates.Selected) - 1 To 0 Step -1
                 mRow = DataGridView1.SelectedRows(mCounter)
-                mClass = New UMPPlayList
-                GetArtistSongs(mCount, mRow.DataBoundItem("Album").ToString.TrimEnd(Chr(0)))
-                mCount = 2
+                mSong = New UMPPlayList
+                GetArtistSongs(mPlayMode, mRow.DataBoundItem("Album").ToString.TrimEnd(Chr(0)))
+                mPlayMode = 2
             Next
         End If
 
@@ -164,19 +164,19 @@ Partial Public Class Playlist
 
     Private Sub menuGenrePlayAllNow_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles menuGenrePlayAllNow.Click
 
-        Dim mCount As Integer = 1
+        Dim mPlayMode As Integer = 1
 
         If lControl = "treeSelection" Then
             GetArtistSongs(1, treeSelection.SelectedNode.Text)
         Else
             Dim mRow As DataGridViewRow
-            Dim mClass As UMPPlayList
+            Dim mSong As UMPPlayList
             ' Same sequence as the album version: mode 1 for the first genre, mode 2 for the rest.
             For mCounter As Integer = DataGridView1.Rows.GetRowCount(DataGridViewElementStates.Selected) - 1 To 0 Step -1
                 mRow = DataGridView1.SelectedRows(mCounter)
-                mClass = New UMPPlayList
-                GetArtistSongs(mCount, mRow.DataBoundItem("Genre").ToString.TrimEnd(Chr(0)))
-                mCount = 2
+                mSong = New UMPPlayList
+                GetArtistSongs(mPlayMode, mRow.DataBoundItem("Genre").ToString.TrimEnd(Chr(0)))
+                mPlayMode = 2
             Next
         End If
 
@@ -205,7 +205,7 @@ Partial Public Class Playlist
                                    " OR [Headers].[Album] IN (SELECT [Favorites].[Description] FROM [Favorites] WHERE [Favorites].[FilterType] = 'ALBUM')" & _
                                    " OR [Headers].[Genre] IN (SELECT [Favorites].[Description] FROM [Favorites] WHERE [Favorites].[FilterType] = 'GENRE')) "
 
-        Dim mDateAdded As String = " AND [DateAdded] >= " & lFilterDate.ToString
+        Dim mDateAdded As String = " AND [DateAdded] >= " & lFilterDate
 
         ' Favourites take precedence: with favourites on, the exclusion filters are dropped even
         ' if chkFiltersActive is checked.
@@ -262,15 +262,15 @@ Partial Public Class Playlist
             ' wrapped in wildcards, so " love " becomes "%love%".
             Select Case cboSearch.SelectedItem
                 Case "Any"
-                    .Parameters.AddWithValue("@Artist", "%" & Trim(txtSearch.Text.ToString) & "%")
-                    .Parameters.AddWithValue("@Album", "%" & Trim(txtSearch.Text.ToString) & "%")
-                    .Parameters.AddWithValue("@Song", "%" & Trim(txtSearch.Text.ToString) & "%")
+                    .Parameters.AddWithValue("@Artist", "%" & Trim(txtSearch.Text) & "%")
+                    .Parameters.AddWithValue("@Album", "%" & Trim(txtSearch.Text) & "%")
+                    .Parameters.AddWithValue("@Song", "%" & Trim(txtSearch.Text) & "%")
                 Case "Artist"
-                    .Parameters.AddWithValue("@Artist", "%" & Trim(txtSearch.Text.ToString) & "%")
+                    .Parameters.AddWithValue("@Artist", "%" & Trim(txtSearch.Text) & "%")
                 Case "Album"
-                    .Parameters.AddWithValue("@Album", "%" & Trim(txtSearch.Text.ToString) & "%")
+                    .Parameters.AddWithValue("@Album", "%" & Trim(txtSearch.Text) & "%")
                 Case "Song"
-                    .Parameters.AddWithValue("@Song", "%" & Trim(txtSearch.Text.ToString) & "%")
+                    .Parameters.AddWithValue("@Song", "%" & Trim(txtSearch.Text) & "%")
             End Select
             .CommandType = CommandType.Text
             .Connection = cnConn

@@ -145,7 +145,7 @@ Public Class LibraryTests
 
                t.SelectedNode = Node(pl, "Artist")
                Dim artists = Column(pl, "Artist")
-               Assert.Equal(Names(t.Nodes(0).Nodes), artists)
+               Assert.Equal(Names(t.Nodes(gArtistNode).Nodes), artists)
                SelectRow(pl, "Artist", "Ben Rowe")
                CallPrivate(pl, "DataGridView1_DoubleClick", Grid(pl), EventArgs.Empty)
                Assert.Same(Node(pl, "Artist", "Ben Rowe"), t.SelectedNode)
