@@ -19,9 +19,9 @@ Public Class AmazonCart
 	Public Sub AddToCart(ByVal oOffer As Amazon.ECS.Offer)
 		
 		Dim httpBinding = New BasicHttpBinding(BasicHttpSecurityMode.Transport)
-		' Int32.MaxValue raises WCF's default 65536-byte reply limit, which larger cart or
+		' This raises WCF's default 65536-byte reply limit, which larger cart or
 		' item replies could exceed.
-		httpBinding.MaxReceivedMessageSize = 2147483647
+		httpBinding.MaxReceivedMessageSize = Integer.MaxValue
 		
 		Dim port = New Amazon.ECS.AWSECommerceServicePortTypeClient(httpBinding, New EndpointAddress("https://" & Globals.gPrefs.Locale & "/onca/soap?Service=AWSECommerceService"))
 		port.ChannelFactory.Endpoint.Behaviors.Add(New AmazonAdsAPI.AmazonSigningEndpointBehavior(Globals.accessKeyId, Globals.secretKey))
@@ -35,16 +35,16 @@ Public Class AmazonCart
 			CreateCart(oOffer)
 		Else
 			
-			Dim r1 = New Amazon.ECS.CartAddRequestItem()
+			Dim cartitem = New Amazon.ECS.CartAddRequestItem()
 			' The offer must carry at least one listing. Only the first is used, and each call
 			' adds quantity 1.
-			r1.OfferListingId = oOffer.OfferListing(0).OfferListingId
-			r1.Quantity = 1
+			cartitem.OfferListingId = oOffer.OfferListing(0).OfferListingId
+			cartitem.Quantity = 1
 			
 			Dim oCart = New Amazon.ECS.CartAddRequest()
 			oCart.CartId = lCartID
 			oCart.HMAC = lHMAC
-			oCart.Items = New Amazon.ECS.CartAddRequestItem(0) {r1}
+			oCart.Items = New Amazon.ECS.CartAddRequestItem(0) {cartitem}
 			
                Dim request = New Amazon.ECS.CartAdd()
                request.AWSAccessKeyId = Globals.accessKeyId
@@ -77,7 +77,7 @@ Public Class AmazonCart
 	Public Function RemoveFromCart(ByVal oItem As String, ByVal oQty As Integer) As Amazon.ECS.CartModifyResponse
 		
 		Dim httpBinding = New BasicHttpBinding(BasicHttpSecurityMode.Transport)
-		httpBinding.MaxReceivedMessageSize = 2147483647
+		httpBinding.MaxReceivedMessageSize = Integer.MaxValue
 		
 		Dim port = New Amazon.ECS.AWSECommerceServicePortTypeClient(httpBinding, New EndpointAddress("https://" & Globals.gPrefs.Locale & "/onca/soap?Service=AWSECommerceService"))
 		port.ChannelFactory.Endpoint.Behaviors.Add(New AmazonAdsAPI.AmazonSigningEndpointBehavior(Globals.accessKeyId, Globals.secretKey))
@@ -125,7 +125,7 @@ Public Class AmazonCart
 	Public Function EmptyCart() As Amazon.ECS.CartClearResponse
 		
 		Dim httpBinding = New BasicHttpBinding(BasicHttpSecurityMode.Transport)
-		httpBinding.MaxReceivedMessageSize = 2147483647
+		httpBinding.MaxReceivedMessageSize = Integer.MaxValue
 		
 		Dim port = New Amazon.ECS.AWSECommerceServicePortTypeClient(httpBinding, New EndpointAddress("https://" & Globals.gPrefs.Locale & "/onca/soap?Service=AWSECommerceService"))
 		port.ChannelFactory.Endpoint.Behaviors.Add(New AmazonAdsAPI.AmazonSigningEndpointBehavior(Globals.accessKeyId, Globals.secretKey))
@@ -165,7 +165,7 @@ Public Class AmazonCart
 	Public Sub CreateCart(ByVal oOffer As Amazon.ECS.Offer)
 		
 		Dim httpBinding = New BasicHttpBinding(BasicHttpSecurityMode.Transport)
-		httpBinding.MaxReceivedMessageSize = 2147483647
+		httpBinding.MaxReceivedMessageSize = Integer.MaxValue
 		
 		Dim port = New Amazon.ECS.AWSECommerceServicePortTypeClient(httpBinding, New EndpointAddress("https://" & Globals.gPrefs.Locale & "/onca/soap?Service=AWSECommerceService"))
 		port.ChannelFactory.Endpoint.Behaviors.Add(New AmazonAdsAPI.AmazonSigningEndpointBehavior(Globals.accessKeyId, Globals.secretKey))
@@ -210,7 +210,7 @@ Public Class AmazonCart
 		Dim iresp As Amazon.ECS.ItemLookupResponse = Nothing
 		
 		Dim httpBinding = New BasicHttpBinding(BasicHttpSecurityMode.Transport)
-		httpBinding.MaxReceivedMessageSize = 2147483647
+		httpBinding.MaxReceivedMessageSize = Integer.MaxValue
 		
 		Dim port = New Amazon.ECS.AWSECommerceServicePortTypeClient(httpBinding, New EndpointAddress("https://" & Globals.gPrefs.Locale & "/onca/soap?Service=AWSECommerceService"))
 		port.ChannelFactory.Endpoint.Behaviors.Add(New AmazonAdsAPI.AmazonSigningEndpointBehavior(Globals.accessKeyId, Globals.secretKey))
@@ -248,7 +248,7 @@ Public Class AmazonCart
 		If lCartID = "" Then Return cartresp
 		
 		Dim httpBinding = New BasicHttpBinding(BasicHttpSecurityMode.Transport)
-		httpBinding.MaxReceivedMessageSize = 2147483647
+		httpBinding.MaxReceivedMessageSize = Integer.MaxValue
 		
 		Dim port = New Amazon.ECS.AWSECommerceServicePortTypeClient(httpBinding, New EndpointAddress("https://" & Globals.gPrefs.Locale & "/onca/soap?Service=AWSECommerceService"))
 		port.ChannelFactory.Endpoint.Behaviors.Add(New AmazonAdsAPI.AmazonSigningEndpointBehavior(Globals.accessKeyId, Globals.secretKey))
@@ -282,7 +282,7 @@ Public Class AmazonCart
 	Public Sub ClearCart()
 		
 		Dim httpBinding = New BasicHttpBinding(BasicHttpSecurityMode.Transport)
-		httpBinding.MaxReceivedMessageSize = 2147483647
+		httpBinding.MaxReceivedMessageSize = Integer.MaxValue
 		
 		Dim port = New Amazon.ECS.AWSECommerceServicePortTypeClient(httpBinding, New EndpointAddress("https://" & Globals.gPrefs.Locale & "/onca/soap?Service=AWSECommerceService"))
 		port.ChannelFactory.Endpoint.Behaviors.Add(New AmazonAdsAPI.AmazonSigningEndpointBehavior(Globals.accessKeyId, Globals.secretKey))

@@ -361,7 +361,7 @@ Public Class DataAccess
 
         sMap = fMapNewsgroup(oNewsgroup)
 
-        Dim cat2 As New ADOX.Catalog
+        Dim catFile As New ADOX.Catalog
         Dim dtCheck As New System.Data.DataTable
 
         sConn = ""
@@ -377,12 +377,12 @@ Public Class DataAccess
 
         'Create Database File
         Try
-            cat2.Create(sConn)
+            catFile.Create(sConn)
         Catch ex As Exception
 
         End Try
 
-        cat2 = Nothing
+        catFile = Nothing
 
         'Open Connection to newsgroup
         Dim cnTemp As OleDbConnection = New OleDbConnection(sConn)
@@ -752,9 +752,9 @@ Public Class DataAccess
             oADP.Fill(oDTUMP)
 
             For Each Row As DataRow In oDTUMP.Rows
-                sArticle = CType(Row.Item("ArticleNumber").ToString, String)
+                sArticle = Row.Item("ArticleNumber").ToString
                 sArticle = sArticle.TrimEnd(CType("", Char))
-                sNewsgroup = CType(Row.Item("NewsGroup").ToString, String)
+                sNewsgroup = Row.Item("NewsGroup").ToString
                 sNewsgroup = sNewsgroup.TrimEnd(CType("", Char))
                 Exit For
             Next
@@ -1047,7 +1047,6 @@ Public Class DataAccess
     Public Shared Function fMapNewsgroup(ByVal oNewsgroup As String) As String
 
         Dim sBuff1 As String = ""
-        Dim sBuff2 As String = ""
 
         For sLoop As Integer = 1 To oNewsgroup.Length
             If Mid(oNewsgroup, sLoop, 1) = "." Then
@@ -1057,9 +1056,7 @@ Public Class DataAccess
             End If
         Next
 
-        sBuff2 = sBuff1
-
-        Return sBuff2
+        Return sBuff1
 
     End Function
     Public Shared Function GetVolSer() As String

@@ -47,7 +47,7 @@ Public Class Cart
         Dim itemTextColumn As XPTable.Models.TextColumn
         Dim priceColumn As XPTable.Models.TextColumn
         Dim qtyColumn As XPTable.Models.TextColumn
-        Dim lASIN As XPTable.Models.TextColumn
+        Dim cartItemIdColumn As XPTable.Models.TextColumn
 
         'Clear the table of all of the rows
         TableModel1.Rows.Clear()
@@ -82,11 +82,11 @@ Public Class Cart
         qtyColumn = New XPTable.Models.TextColumn("Qty", 30)
         qtyColumn.Alignment = XPTable.Models.ColumnAlignment.Right
 
-        ' This column holds the CartItemId, not an ASIN. It is hidden, but edits and removals read
+        ' This column holds the CartItemId. It is hidden, but edits and removals read
         ' it from cell 4.
-        lASIN = New XPTable.Models.TextColumn("", 25)
-        lASIN.Visible = False
-        lASIN.Editable = False
+        cartItemIdColumn = New XPTable.Models.TextColumn("", 25)
+        cartItemIdColumn.Visible = False
+        cartItemIdColumn.Editable = False
 
         'set up the headerrenderer
         gradientRenderer = New XPTable.Renderers.GradientHeaderRenderer
@@ -97,7 +97,7 @@ Public Class Cart
         ' to the cart.
         Table1.ColumnModel = New XPTable.Models.ColumnModel( _
             New XPTable.Models.Column() {itemImageColumn, itemTextColumn, _
-                priceColumn, qtyColumn, lASIN})
+                priceColumn, qtyColumn, cartItemIdColumn})
 
         lURL = myCart.Cart(0).PurchaseURL
 
@@ -216,15 +216,15 @@ Public Class Cart
 
     Private Sub picEmpty_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles picEmpty.Click
         Dim amzn As AmazonCart
-        Dim lError As Amazon.ECS.CartClearResponse
+        Dim myCart As Amazon.ECS.CartClearResponse
 
         'Get confirmation from the user that they really want to empty the cart
         If MsgBox("Are you sure you want to remove all of the items in your shopping cart?", MsgBoxStyle.YesNo + MsgBoxStyle.Question, "Empty Cart?") = MsgBoxResult.Yes Then
             'empty the cart
             amzn = New AmazonCart
             ' The form stays open if the response still lists items.
-            lError = amzn.EmptyCart()
-            If lError.Cart(0).CartItems Is Nothing Then
+            myCart = amzn.EmptyCart()
+            If myCart.Cart(0).CartItems Is Nothing Then
                 MsgBox("Your shopping cart has been emptied.")
                 Me.Close()
                 Exit Sub

@@ -41,7 +41,7 @@ Public Class frmInfo
 
     Private Sub LoadAlbum()
         Dim httpBinding As New BasicHttpBinding(BasicHttpSecurityMode.Transport)
-        httpBinding.MaxReceivedMessageSize = 2147483647
+        httpBinding.MaxReceivedMessageSize = Integer.MaxValue
         Dim wsClient As New AWSECommerceServicePortTypeClient(httpBinding, New EndpointAddress("https://" & gPrefs.Locale & "/onca/soap?Service=AWSECommerceService"))
         wsClient.ChannelFactory.Endpoint.Behaviors.Add(New AmazonAdsAPI.AmazonSigningEndpointBehavior(accessKeyId, secretKey))
 

@@ -159,7 +159,7 @@ Public Class frmMain
     ''' </summary>
     Private Function GetTime(ms As Integer) As [String]
         If ms < 0 Then ms = 0
-        Dim dt As New DateTime(ms * 10000L)
+        Dim dt As New DateTime(ms * TimeSpan.TicksPerMillisecond)
         Return dt.ToString("mm:ss")
     End Function
 
@@ -524,8 +524,8 @@ Public Class frmMain
             Do
                 For iTry = 1 To 6
                     Dim myClientBinding As New BasicHttpBinding(BasicHttpSecurityMode.Transport)
-                    ' 2147483647 is Int32.MaxValue, which lifts the size limit on the SOAP reply.
-                    myClientBinding.MaxReceivedMessageSize = 2147483647
+                    ' This lifts the size limit on the SOAP reply.
+                    myClientBinding.MaxReceivedMessageSize = Integer.MaxValue
                     Dim wsClient As New AWSECommerceServicePortTypeClient(myClientBinding, New System.ServiceModel.EndpointAddress("https://" & GetImageTries(iTry) & "/onca/soap?Service=AWSECommerceService"))
                     wsClient.ChannelFactory.Endpoint.Behaviors.Add(New UMP.AmazonAdsAPI.AmazonSigningEndpointBehavior(Globals.accessKeyId, Globals.secretKey))
 
@@ -649,7 +649,7 @@ Public Class frmMain
             ' words are kept.
             If (oType = "ARTIST") And (Mid(oText, n, 1) = "&") And (n > 10) Then Exit For
             If Chars.Contains(Mid$(oText, n, 1)) Then
-                tText = tText & Mid(oText, n, 1).ToString
+                tText = tText & Mid(oText, n, 1)
             Else
                 tText = tText & " "
             End If
@@ -705,14 +705,14 @@ Public Class frmMain
 
         For n As Integer = 1 To srcText1.Length
             If Chars.Contains(Mid$(srcText1, n, 1)) Then
-                newText1 = newText1 & Mid(srcText1, n, 1).ToString
+                newText1 = newText1 & Mid(srcText1, n, 1)
             Else
                 newText1 = newText1 & " "
             End If
         Next
         For n As Integer = 1 To oDestText.Length
             If Chars.Contains(Mid$(oDestText, n, 1)) Then
-                destText1 = destText1 & Mid(oDestText, n, 1).ToString
+                destText1 = destText1 & Mid(oDestText, n, 1)
             Else
                 destText1 = destText1 & " "
             End If
@@ -1306,13 +1306,10 @@ Public Class frmMain
     End Sub
 
     Private Sub bgDownloader_ProgressChanged(sender As Object, e As System.ComponentModel.ProgressChangedEventArgs) Handles bgDownloader.ProgressChanged
-        Dim lVal As Integer
-
-        lVal = e.ProgressPercentage
         ' A negative value is not a percentage. -10000 hides the bar, and any other negative value
         ' sets the range. For example, -50 gives Min 1, Max 51 and restarts at 1. Later positive
         ' values are positions in that range.
-        If lVal < 0 Then
+        If e.ProgressPercentage < 0 Then
             If e.ProgressPercentage = -10000 Then
                 pgsProgress.Visible = False
             Else
