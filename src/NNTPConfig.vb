@@ -15,9 +15,9 @@ Public Class NNTPConfig
         toolTip.SetToolTip(lblPassword, sMsg)
         toolTip.SetToolTip(txtPassword, sMsg)
 
-        sMsg = "Enter the port given to you by your usenet provider." & Chr(13) & Chr(10)
-        sMsg &= "The default is 119 for most providers but if you" & Chr(13) & Chr(10)
-        sMsg &= "have problems connecting you might choose" & Chr(13) & Chr(10)
+        sMsg = "Enter the port given to you by your usenet provider." & vbCrLf
+        sMsg &= "The default is 119 for most providers but if you" & vbCrLf
+        sMsg &= "have problems connecting you might choose" & vbCrLf
         sMsg &= "a different port if available on your service."
         toolTip.SetToolTip(lblPort, sMsg)
         toolTip.SetToolTip(txtPort, sMsg)
@@ -26,12 +26,12 @@ Public Class NNTPConfig
         toolTip.SetToolTip(lblUsername, sMsg)
         toolTip.SetToolTip(txtUsername, sMsg)
 
-        sMsg = "SSL offers a secure connection to usenet and offers privacy." & Chr(13) & Chr(10)
+        sMsg = "SSL offers a secure connection to usenet and offers privacy." & vbCrLf
         sMsg &= "UMP! does plan to support this in the future."
         toolTip.SetToolTip(lblSSL, sMsg)
         toolTip.SetToolTip(lblSSL2, sMsg)
 
-        sMsg = "Click this link to take you to our Usenet webpage" & Chr(13) & Chr(10)
+        sMsg = "Click this link to take you to our Usenet webpage" & vbCrLf
         sMsg &= "and we will help you find a usenet provider."
         toolTip.SetToolTip(LinkLabel1, sMsg)
 
@@ -72,8 +72,7 @@ Public Class NNTPConfig
 
         Me.lblVersion.Text = "v" & v.Major.ToString & ".1." & v.Build.ToString
 
-        Dim sLocale As String = gPrefs.Locale
-        Select Case sLocale
+        Select Case gPrefs.Locale
             Case "webservices.amazon.ca"
                 cboAmazon.SelectedItem = "Canada"
             Case "webservices.amazon.fr"
@@ -155,11 +154,11 @@ Public Class NNTPConfig
                     g = Nothing
                 End If
             Catch ex As Exception
-                sMsg = "UMP! Media Player has attempted to connect with the" & Chr(13) & Chr(10)
-                sMsg &= "information you supplied but was unable to connect." & Chr(13) & Chr(10) & Chr(13) & Chr(10)
-                sMsg &= "Note: If the information you provided is correct" & Chr(13) & Chr(10)
-                sMsg &= "and you still cannot connect, it may be an issue" & Chr(13) & Chr(10)
-                sMsg &= "related to your Antivirus or Firewall software." & Chr(13) & Chr(10) & Chr(13) & Chr(10)
+                sMsg = "UMP! Media Player has attempted to connect with the" & vbCrLf
+                sMsg &= "information you supplied but was unable to connect." & vbCrLf & vbCrLf
+                sMsg &= "Note: If the information you provided is correct" & vbCrLf
+                sMsg &= "and you still cannot connect, it may be an issue" & vbCrLf
+                sMsg &= "related to your Antivirus or Firewall software." & vbCrLf & vbCrLf
                 sMsg &= "Please make corrections and try again."
                 MsgBox(sMsg, MsgBoxStyle.Exclamation, "Connection Not Successful!")
                 TabControl1.Enabled = True
@@ -174,11 +173,11 @@ Public Class NNTPConfig
         End If
 
         If cboAmazon.SelectedIndex = 0 Then
-            sMsg = "UMP! Media Player lets you purchase the music you" & Chr(13) & Chr(10)
-            sMsg &= "listen to from Amazon." & Chr(13) & Chr(10) & Chr(13) & Chr(10)
-            sMsg &= "UMP! Media Player needs you to select the Amazon" & Chr(13) & Chr(10)
-            sMsg &= "locale you would buy from or the closest locale" & Chr(13) & Chr(10)
-            sMsg &= "for your region." & Chr(13) & Chr(10) & Chr(13) & Chr(10)
+            sMsg = "UMP! Media Player lets you purchase the music you" & vbCrLf
+            sMsg &= "listen to from Amazon." & vbCrLf & vbCrLf
+            sMsg &= "UMP! Media Player needs you to select the Amazon" & vbCrLf
+            sMsg &= "locale you would buy from or the closest locale" & vbCrLf
+            sMsg &= "for your region." & vbCrLf & vbCrLf
             MsgBox(sMsg, MsgBoxStyle.Information, "Select An Amazon Locale")
             TabControl1.Enabled = True
             btnOK.Enabled = True
@@ -391,18 +390,18 @@ Public Class NNTPConfig
     Private Sub lblWhyRegister_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles lblWhyRegister.Click
         Dim sMsg As String = ""
 
-        sMsg = "Why Register your copy of UMP!?" & Chr(13) & Chr(10) & Chr(13) & Chr(10)
-        sMsg &= "There are several reasons why you would want to register." & Chr(13) & Chr(10)
-        sMsg &= "Registering your software enables you to 'cache' the music" & Chr(13) & Chr(10)
-        sMsg &= "that is downloaded from usenet which means that when you" & Chr(13) & Chr(10)
-        sMsg &= "replay songs you've already heard and downloaded, they won't" & Chr(13) & Chr(10)
-        sMsg &= "have to be downloaded again to play them which will make your" & Chr(13) & Chr(10)
-        sMsg &= "player respond faster when selecting songs to play." & Chr(13) & Chr(10) & Chr(13) & Chr(10)
-        sMsg &= "Another good reason is that when songs become too old and" & Chr(13) & Chr(10)
-        sMsg &= "unavailable on your usenet account, those songs will still" & Chr(13) & Chr(10)
-        sMsg &= "be available for you to listen to and enjoy." & Chr(13) & Chr(10) & Chr(13) & Chr(10)
-        sMsg &= "Registering also allows us to continue improving and enhancing" & Chr(13) & Chr(10)
-        sMsg &= "this software to provide you with a growing better product." & Chr(13) & Chr(10)
+        sMsg = "Why Register your copy of UMP!?" & vbCrLf & vbCrLf
+        sMsg &= "There are several reasons why you would want to register." & vbCrLf
+        sMsg &= "Registering your software enables you to 'cache' the music" & vbCrLf
+        sMsg &= "that is downloaded from usenet which means that when you" & vbCrLf
+        sMsg &= "replay songs you've already heard and downloaded, they won't" & vbCrLf
+        sMsg &= "have to be downloaded again to play them which will make your" & vbCrLf
+        sMsg &= "player respond faster when selecting songs to play." & vbCrLf & vbCrLf
+        sMsg &= "Another good reason is that when songs become too old and" & vbCrLf
+        sMsg &= "unavailable on your usenet account, those songs will still" & vbCrLf
+        sMsg &= "be available for you to listen to and enjoy." & vbCrLf & vbCrLf
+        sMsg &= "Registering also allows us to continue improving and enhancing" & vbCrLf
+        sMsg &= "this software to provide you with a growing better product." & vbCrLf
         sMsg &= "And as always, your support would greatly be appreciated."
         MsgBox(sMsg, MsgBoxStyle.Information, "Why Register?")
 
